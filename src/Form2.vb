@@ -1,5 +1,11 @@
 Imports System.Drawing.Imaging
 Imports Microsoft.VisualBasic.ApplicationServices
+Imports System.IO
+Imports System.Net
+Imports Microsoft.Win32
+Imports System.ComponentModel
+Imports System.Security.Cryptography
+Imports System.Net.Mail
 
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
@@ -34,6 +40,1246 @@ Partial Public Class Form2
         Finally
             MyBase.Dispose(disposing)
         End Try
+    End Sub
+
+
+    Friend WithEvents Button21 As Button
+    Friend WithEvents Timer28 As System.Windows.Forms.Timer
+    Friend WithEvents Timer29 As System.Windows.Forms.Timer
+    Friend WithEvents Button22 As Button
+    Friend WithEvents ComboBox5 As ComboBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Timer13 As System.Windows.Forms.Timer
+    Friend WithEvents Timer30 As System.Windows.Forms.Timer
+    Friend WithEvents Button23 As Button
+
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Label8.Text = "votre version de lormerix downloaders: " & version
+        ComboBox2.SelectedItem = "@gmail.com"
+
+        Try
+            If My.Computer.Network.Ping("www.google.fr") Then
+                Dim clien As New WebClient
+
+
+                Dim temps2 = clien.DownloadString("http://files.example/downloads/server temps.txt")
+
+                If temps2 = 1 Then
+                    MsgBox("les serveur de lormerix downloaders sont en maintenance", MsgBoxStyle.Exclamation)
+                Else
+                    Dim fichierco() As String = IO.File.ReadAllLines(connecter)
+
+
+                    If fichierco(0) = 1 Then
+                        Panel2.Show()
+                        Panel3.Show()
+                        Label15.Text = "compte de: " & nomutilisateur
+                        loadco()
+
+
+                    Else
+
+                        ChromeTabcontrol1.TabPages.Remove(TabPage6)
+                        finiload()
+                    End If
+
+                End If
+            Else
+                Form1.NotifyIcon1.BalloonTipTitle = "compte"
+                Form1.NotifyIcon1.BalloonTipText = "vous n'êtes pas connectera internet"
+                Form1.NotifyIcon1.ShowBalloonTip(1)
+            End If
+
+        Catch ex As Exception
+            Form1.NotifyIcon1.BalloonTipTitle = "compte"
+            Form1.NotifyIcon1.BalloonTipText = "vous n'êtes pas connectera internet"
+            Form1.NotifyIcon1.ShowBalloonTip(1)
+        End Try
+
+    End Sub
+
+    Private Sub Form2_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
+        Dim répense As MsgBoxResult
+
+        répense = MsgBox("voulez vous enregister ?", MsgBoxStyle.YesNo)
+
+        If répense = MsgBoxResult.Yes Then
+            Dim cleUtilisateur As RegistryKey
+            cleUtilisateur = Registry.CurrentUser
+            Dim KeyValue As Integer = 0
+
+            Dim regkey As Microsoft.Win32.RegistryKey
+            regkey = cleUtilisateur.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+
+            Dim somEntrée1 = Nothing
+
+            If regkey.GetValue((Application.ProductName)) Is Nothing Then
+                somEntrée1 = 0
+
+            Else
+                somEntrée1 = 1
+
+            End If
+
+            If ChromeCheckbox1.Checked = True Then
+                startwin = 1
+
+                If somEntrée1 = 0 Then
+                    regkey.SetValue(Application.ProductName, Application.ExecutablePath,
+                                RegistryValueKind.String)
+                End If
+
+            Else
+                startwin = 0
+
+
+                If somEntrée1 = 1 Then
+                    regkey.DeleteValue(Application.ProductName)
+                End If
+
+            End If
+
+            If ChromeCheckbox2.Checked = True Then
+                startupdate = 1
+            Else
+                startupdate = 0
+            End If
+
+            If ChromeCheckbox3.Checked = True Then
+                startdlupdate = 1
+            Else
+                startdlupdate = 0
+            End If
+
+            If ChromeCheckbox5.Checked = True Then
+                confirmclose = 1
+            Else
+                confirmclose = 0
+            End If
+
+            Dim file2 = New System.IO.StreamWriter(setting)
+            file2.WriteLine(startwin)
+            file2.WriteLine(startupdate)
+            file2.WriteLine(startdlupdate)
+            file2.WriteLine(confirmclose)
+            file2.Close()
+
+            If dosier = 0 Then
+
+                Dim file1 = New System.IO.StreamWriter(setting2)
+                file1.WriteLine(0)
+                file1.Close()
+
+                dldos = ""
+            Else
+
+                Dim file1 = New System.IO.StreamWriter(setting2)
+                file1.WriteLine(1)
+                file1.WriteLine(dosier2)
+                file1.Close()
+
+                dldos = dosier2
+            End If
+
+
+            Dim file3 = New System.IO.StreamWriter(setting3)
+            file3.WriteLine(set2)
+            file3.Close()
+
+            MsgBox("les paramètre ont bien êtê enregister", MsgBoxStyle.Information)
+
+            If startpara = 0 Then
+                Form1.Visible = True
+            ElseIf startpara = 2 Then
+                Form1.Visible = False
+                Form28.Visible = True
+                startpara = 0
+            Else
+                Form1.Visible = False
+                Form3.Visible = True
+                startpara = 0
+            End If
+        Else
+
+            If startpara = 0 Then
+                Form1.Visible = True
+            ElseIf startpara = 2 Then
+                Form1.Visible = False
+                Form28.Visible = True
+                startpara = 0
+            Else
+                Form1.Visible = False
+                Form3.Visible = True
+                startpara = 0
+            End If
+        End If
+
+    End Sub
+
+    Private Sub Form2_LocationChanged(sender As Object, e As EventArgs) Handles Me.LocationChanged
+        If startpara = 0 Then
+            Form1.Location = Me.Location
+        Else
+            Form3.Location = Me.Location
+
+        End If
+
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Timer1.Stop()
+        Button8.Text = "rechercher des mis a jours"
+        Button8.Enabled = True
+    End Sub
+
+    Public Sub vérificompte()
+
+
+
+        Try
+
+            If My.Computer.Network.Ping("www.google.fr") Then
+                Dim clien As New WebClient
+
+                Dim temps = clien.DownloadString("http://files.example/downloads/server temps.txt")
+
+                If temps = 1 Then
+                    MsgBox("les serveur de lormerix downloaders sont en maintenance", MsgBoxStyle.Exclamation)
+                Else
+                    vérificompte2()
+                End If
+            Else
+                MsgBox("vous être pas connect a internet", MsgBoxStyle.Critical)
+            End If
+        Catch ex As Exception
+            MsgBox("vous être pas connect a internet", MsgBoxStyle.Critical)
+
+        End Try
+    End Sub
+
+    Public Sub vérificompte2()
+
+        Try
+
+
+            Dim requete = DirectCast(WebRequest.Create(ipserver & "utilisateur/"), FtpWebRequest)
+            requete.Credentials = New NetworkCredential("ftp_user", passftp)
+            requete.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim structureReponse = requete.GetResponse()
+            Dim flux = New StreamReader(structureReponse.GetResponseStream())
+            Dim fichier = flux.ReadLine()
+
+            While fichier IsNot Nothing
+
+
+                IO.Directory.CreateDirectory(dostemps & fichier)
+
+                fichier = flux.ReadLine()
+            End While
+            flux.Close()
+
+
+            If IO.Directory.Exists(dostemps & TextBox10.Text) Then
+
+                MsgBox("Le pseudo: " & TextBox10.Text & " est dêjâ utiliser", MsgBoxStyle.Critical)
+
+                For Each fichieraz As String In IO.Directory.GetDirectories(dostemps)
+
+
+                    Dim infoRep As New IO.FileInfo(fichieraz)
+
+                    IO.Directory.Delete(dostemps & infoRep.Name)
+
+                Next
+
+            Else
+
+
+                For Each fichieraz As String In IO.Directory.GetDirectories(dostemps)
+
+                    Dim infoRep As New IO.FileInfo(fichieraz)
+
+                    IO.Directory.Delete(dostemps & infoRep.Name)
+
+                Next
+                créercompte3()
+
+            End If
+        Catch ex As Exception
+            Timer2.Start()
+        End Try
+
+
+    End Sub
+
+    Public Sub créercompte()
+        Try
+
+
+            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text), FtpWebRequest)
+
+
+            Dim flux As Stream = Nothing
+
+
+            request.Credentials = New NetworkCredential("ftp_user", passftp)
+            request.Method = WebRequestMethods.Ftp.MakeDirectory
+
+            Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+
+
+            flux = response.GetResponseStream()
+
+
+            flux.Close()
+            response.Close()
+            créercompte10()
+        Catch ex As Exception
+            Timer3.Start()
+        End Try
+    End Sub
+
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        Timer2.Stop()
+        Try
+
+
+            Dim requete = DirectCast(WebRequest.Create(ipserver & "utilisateur/"), FtpWebRequest)
+            requete.Credentials = New NetworkCredential("ftp_user", passftp)
+            requete.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim structureReponse = requete.GetResponse()
+            Dim flux = New StreamReader(structureReponse.GetResponseStream())
+            Dim fichier = flux.ReadLine()
+
+            While fichier IsNot Nothing
+
+
+                IO.Directory.CreateDirectory(dostemps & fichier)
+
+                fichier = flux.ReadLine()
+            End While
+            flux.Close()
+
+
+
+            If IO.Directory.Exists(dostemps & TextBox10.Text) Then
+
+                For Each fichieraz As String In IO.Directory.GetDirectories(dostemps)
+
+                    Dim infoRep As New IO.FileInfo(fichieraz)
+
+                    IO.Directory.Delete(dostemps & infoRep.Name)
+
+                Next
+
+                MsgBox("Le pseudo: " & TextBox10.Text & " est dêjâ utiliser", MsgBoxStyle.Critical)
+
+            Else
+                For Each fichieraz As String In IO.Directory.GetDirectories(dostemps)
+
+                    Dim infoRep As New IO.FileInfo(fichieraz)
+
+                    IO.Directory.Delete(dostemps & infoRep.Name)
+
+                Next
+
+                créercompte3()
+
+            End If
+        Catch ex As Exception
+            Timer2.Start()
+        End Try
+
+    End Sub
+
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
+
+        Timer3.Stop()
+
+        Try
+
+
+            Dim request As FtpWebRequest = DirectCast(WebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text), FtpWebRequest)
+
+
+            Dim flux As Stream = Nothing
+
+
+            request.Credentials = New NetworkCredential("ftp_user", passftp)
+            request.Method = WebRequestMethods.Ftp.MakeDirectory
+
+            Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+
+
+            flux = response.GetResponseStream()
+
+
+            flux.Close()
+            response.Close()
+            créercompte10()
+        Catch ex As Exception
+            Timer3.Start()
+        End Try
+
+
+    End Sub
+
+    Public Sub créercompte2()
+
+        Dim file2 = New System.IO.StreamWriter(dostemps & "index.php")
+        file2.WriteLine("<?php")
+        file2.WriteLine("echo " & Chr(34) & "Erreur 404 page non trouvez" & Chr(34) & ";")
+        file2.WriteLine("?>")
+        file2.Close()
+
+        Dim file3 = New System.IO.StreamWriter(dostemps & "admin.txt")
+        file3.WriteLine("0")
+        file3.Close()
+
+        Dim file4 = New System.IO.StreamWriter(dostemps & "vérification.txt")
+        file4.WriteLine("0")
+        file4.Close()
+
+        Dim file5 = New System.IO.StreamWriter(dostemps & "money.txt")
+        file5.WriteLine("0")
+        file5.Close()
+
+        Dim file6 = New System.IO.StreamWriter(dostemps & "level.txt")
+        file6.WriteLine("0")
+        file6.Close()
+
+        Dim file6xp = New System.IO.StreamWriter(dostemps & "XP.txt")
+        file6xp.WriteLine("0")
+        file6xp.Close()
+
+        Dim file7 = New System.IO.StreamWriter(dostemps & "up.txt")
+        file7.WriteLine("0")
+        file7.Close()
+
+        Dim Clef As String = "CHANGEME"
+        Dim res As String
+        Dim sourceBytes() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox11.Text)
+        Dim codageBytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes(Clef)
+        Dim DES As New DESCryptoServiceProvider
+        DES.Key = codageBytesCle
+        DES.IV = codageBytesCle
+        Dim encrypteur As ICryptoTransform
+        Dim tableauCryptage() As Byte
+        encrypteur = DES.CreateEncryptor()
+        tableauCryptage = encrypteur.TransformFinalBlock(sourceBytes, 0, sourceBytes.Length)
+        res = Convert.ToBase64String(tableauCryptage)
+
+        If TextBox14.Visible = True Then
+
+            Dim Clef2 As String = "CHANGEME"
+            Dim res2 As String
+            Dim sourceBytes2() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox13.Text & TextBox14.Text)
+            Dim codageBytesCle2() As Byte = System.Text.Encoding.UTF8.GetBytes(Clef2)
+            Dim DES2 As New DESCryptoServiceProvider
+            DES.Key = codageBytesCle
+            DES.IV = codageBytesCle
+            Dim encrypteur2 As ICryptoTransform
+            Dim tableauCryptage2() As Byte
+            encrypteur2 = DES.CreateEncryptor()
+            tableauCryptage2 = encrypteur.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
+            res2 = Convert.ToBase64String(tableauCryptage2)
+
+            Dim file8 = New System.IO.StreamWriter(dostemps & "mail.txt")
+            file8.WriteLine(res2)
+            file8.Close()
+        Else
+
+
+            Dim Clef2 As String = "CHANGEME"
+            Dim res2 As String
+            Dim sourceBytes2() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox13.Text & ComboBox2.Text)
+            Dim codageBytesCle2() As Byte = System.Text.Encoding.UTF8.GetBytes(Clef2)
+            Dim DES2 As New DESCryptoServiceProvider
+            DES.Key = codageBytesCle
+            DES.IV = codageBytesCle
+            Dim encrypteur2 As ICryptoTransform
+            Dim tableauCryptage2() As Byte
+            encrypteur2 = DES.CreateEncryptor()
+            tableauCryptage2 = encrypteur.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
+            res2 = Convert.ToBase64String(tableauCryptage2)
+
+            Dim file8 = New System.IO.StreamWriter(dostemps & "mail.txt")
+            file8.WriteLine(res2)
+            file8.Close()
+        End If
+
+
+        Dim file9 = New System.IO.StreamWriter(dostemps & "pass.txt")
+        file9.WriteLine(res)
+        file9.Close()
+
+        'sauvgarde d'image
+
+        PictureBox7.Image.Save(dostemps & "\photo.png")
+
+        intexup()
+
+    End Sub
+
+    Public Sub créercompte3()
+
+        Try
+            IO.Directory.CreateDirectory(dostemps & TextBox10.Text)
+            IO.Directory.Delete(dostemps & TextBox10.Text)
+
+            Me.UseWaitCursor = True
+            Panel2.Enabled = False
+
+            créercompte()
+
+        Catch ex As Exception
+            MsgBox("votre pseudo contient des caratère interdi", MsgBoxStyle.Exclamation)
+        End Try
+
+    End Sub
+
+    Public Sub intexup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "index.php", ipserver & "utilisateur/" & TextBox10.Text & "/index.php")
+            IO.File.Delete(dostemps & "index.php")
+
+            adminup()
+        Catch ex As Exception
+            Timer4.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
+        Timer4.Stop()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "index.php", ipserver & "utilisateur/" & TextBox10.Text & "/index.php")
+            IO.File.Delete(dostemps & "index.php")
+
+            adminup()
+        Catch ex As Exception
+            Timer4.Start()
+
+        End Try
+
+    End Sub
+    Public Sub adminup()
+
+        Try
+            My.Computer.Network.UploadFile(dostemps & "admin.txt", ipserver & "utilisateur/" & TextBox10.Text & "/admin.txt")
+            IO.File.Delete(dostemps & "admin.txt")
+
+            vérificationup()
+        Catch ex As Exception
+            Timer5.Start()
+
+        End Try
+
+    End Sub
+
+    Private Sub Timer5_Tick(sender As Object, e As EventArgs) Handles Timer5.Tick
+        Timer5.Stop()
+
+        Try
+            My.Computer.Network.UploadFile(dostemps & "admin.txt", ipserver & "utilisateur/" & TextBox10.Text & "/admin.txt")
+            IO.File.Delete(dostemps & "admin.txt")
+
+            vérificationup()
+        Catch ex As Exception
+            Timer5.Start()
+
+        End Try
+    End Sub
+    Public Sub vérificationup()
+
+        Try
+            My.Computer.Network.UploadFile(dostemps & "vérification.txt", ipserver & "utilisateur/" & TextBox10.Text & "/vérification.txt")
+            IO.File.Delete(dostemps & "vérification.txt")
+
+            moneyup()
+        Catch ex As Exception
+            Timer6.Start()
+
+        End Try
+
+    End Sub
+
+    Private Sub Timer6_Tick(sender As Object, e As EventArgs) Handles Timer6.Tick
+        Timer6.Stop()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "vérification.txt", ipserver & "utilisateur/" & TextBox10.Text & "/vérification.txt")
+            IO.File.Delete(dostemps & "vérification.txt")
+
+            moneyup()
+        Catch ex As Exception
+            Timer6.Start()
+
+        End Try
+    End Sub
+
+    Public Sub moneyup()
+
+        Try
+            My.Computer.Network.UploadFile(dostemps & "money.txt", ipserver & "utilisateur/" & TextBox10.Text & "/money.txt")
+            IO.File.Delete(dostemps & "money.txt")
+
+            passup()
+        Catch ex As Exception
+            Timer7.Start()
+
+        End Try
+
+    End Sub
+
+    Private Sub Timer7_Tick(sender As Object, e As EventArgs) Handles Timer7.Tick
+        Timer7.Stop()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "money.txt", ipserver & "utilisateur/" & TextBox10.Text & "/money.txt")
+            IO.File.Delete(dostemps & "money.txt")
+
+            passup()
+        Catch ex As Exception
+            Timer7.Start()
+
+        End Try
+
+    End Sub
+
+    Public Sub passup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "pass.txt", ipserver & "utilisateur/" & TextBox10.Text & "/pass.txt")
+            IO.File.Delete(dostemps & "pass.txt")
+
+            mailup()
+        Catch ex As Exception
+            Timer8.Start()
+
+        End Try
+
+    End Sub
+
+    Private Sub Timer8_Tick(sender As Object, e As EventArgs) Handles Timer8.Tick
+        Timer8.Stop()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "pass.txt", ipserver & "utilisateur/" & TextBox10.Text & "/pass.txt")
+            IO.File.Delete(dostemps & "pass.txt")
+
+            mailup()
+        Catch ex As Exception
+            Timer8.Start()
+
+        End Try
+    End Sub
+
+    Public Sub mailup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "mail.txt", ipserver & "utilisateur/" & TextBox10.Text & "/mail.txt")
+
+            IO.File.Delete(dostemps & "mail.txt")
+
+
+            photoup()
+        Catch ex As Exception
+            Timer9.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer9_Tick(sender As Object, e As EventArgs) Handles Timer9.Tick
+        Timer9.Stop()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "mail.txt", ipserver & "utilisateur/" & TextBox10.Text & "/mail.txt")
+
+            IO.File.Delete(dostemps & "mail.txt")
+
+
+            photoup()
+        Catch ex As Exception
+            Timer9.Start()
+
+        End Try
+    End Sub
+
+    Friend WithEvents TextBox8 As TextBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents ComboBox2 As ComboBox
+    Friend WithEvents TextBox13 As TextBox
+    Friend WithEvents TextBox11 As TextBox
+    Friend WithEvents TextBox10 As TextBox
+
+    Private Sub Timer16_Tick(sender As Object, e As EventArgs) Handles Timer16.Tick
+        Timer16.Stop()
+        If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
+            Form1.PictureBox11.Image.Dispose()
+            System.IO.File.Delete(doscompte & "photo.png")
+            PictureBox8.Image = Image.FromFile(OpenFileDialog2.FileName)
+            PictureBox8.Image.Save(doscompte & "photo.png")
+            Form1.PictureBox11.Image = Image.FromFile(doscompte & "photo.png")
+
+            Try
+                My.Computer.Network.UploadFile(doscompte & "photo.png", ipserver & "utilisateur/" & nomutilisateur & "/photo.png")
+                MsgBox("votre photo de profil est bien êtê modifier",
+                       MsgBoxStyle.Information)
+            Catch ex As Exception
+                Timer16.Start()
+                Exit Sub
+            End Try
+        End If
+    End Sub
+
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
+        Form17.ShowDialog()
+    End Sub
+
+    Public Sub créercompte10()
+        Try
+            Dim ftpRequest As FtpWebRequest = CType(FtpWebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text & "/liste"), FtpWebRequest)
+            Dim stream As Stream = Nothing
+            ftpRequest.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            ftpRequest.Method = "MKD"
+            Dim response As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+            stream = response.GetResponseStream
+            stream.Close()
+            response.Close()
+            créercompte11()
+        Catch ex As Exception
+            Timer17.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Public Sub créercompte11()
+        Try
+            Dim ftpRequest As FtpWebRequest = CType(FtpWebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération/"), FtpWebRequest)
+            Dim stream As Stream = Nothing
+            ftpRequest.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            ftpRequest.Method = "MKD"
+            Dim response As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+            stream = response.GetResponseStream
+            stream.Close()
+            response.Close()
+            créercompte2()
+
+        Catch ex As Exception
+            Timer18.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer17_Tick(sender As Object, e As EventArgs) Handles Timer17.Tick
+        Timer17.Stop()
+        Try
+            Dim ftpRequest As FtpWebRequest = CType(FtpWebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text & "/liste"), FtpWebRequest)
+            Dim stream As Stream = Nothing
+            ftpRequest.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            ftpRequest.Method = "MKD"
+            Dim response As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+            stream = response.GetResponseStream
+            stream.Close()
+            response.Close()
+            créercompte11()
+        Catch ex As Exception
+            Timer17.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer18_Tick(sender As Object, e As EventArgs) Handles Timer18.Tick
+        Timer18.Stop()
+        Try
+            Dim ftpRequest As FtpWebRequest = CType(FtpWebRequest.Create(ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération"), FtpWebRequest)
+            Dim stream As Stream = Nothing
+            ftpRequest.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            ftpRequest.Method = "MKD"
+            Dim response As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+            stream = response.GetResponseStream
+            stream.Close()
+            response.Close()
+            créercompte2()
+        Catch ex As Exception
+            Timer18.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Public Sub mailcréer()
+        If TextBox14.Visible = True Then
+            Dim MonEmail As New MailMessage()
+
+
+            Dim MonServeurSmtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
+
+            Dim destinataire As String
+            destinataire = TextBox13.Text & TextBox14.Text
+
+            Dim body As String
+            body = "Bonjour, " & TextBox10.Text & vbCrLf & vbCrLf _
+        & "Bienvenue sur Lormerix downloaders, vôtre compte a bien êtê créer !!! grâce a ce compte vous pourrez télécharger et publier des fichiers etc ... " & vbCrLf & vbCrLf _
+                & "vôtre nom d'utilisateur est: " & TextBox10.Text & vbCrLf & vbCrLf _
+                & "vôtre mots de passe est: " & TextBox11.Text & vbCrLf & vbCrLf _
+                & "lien de téléchargement de: Lormerix downloaders" & vbCrLf & "http://produit.example/" & vbCrLf & vbCrLf _
+                & "Vous pouvez retrouvez en pièce jointe vos code de récupération qui vous permettras de récuperer votre compte en cas de probléme." & vbCrLf & vbCrLf _
+                & "Nous vous souhaitons une bonne journée."
+
+            MonEmail.From = New MailAddress("noreply@produit.example")
+            MonEmail.To.Add(destinataire)
+            MonEmail.Subject = "compte Lormerix downloaders"
+            MonEmail.Body = body
+            MonServeurSmtp.Port = "587"
+            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", "<MOT_DE_PASSE_SMTP>")
+            MonServeurSmtp.EnableSsl = True
+            Dim MaPieceJointe As New System.Net.Mail.Attachment(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
+            Dim MaPieceJointe2 As New System.Net.Mail.Attachment(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
+            Dim MaPieceJointe3 As New System.Net.Mail.Attachment(dostemps & "code 3 de récupération " & TextBox10.Text & ".txt")
+            MonEmail.Attachments.Add(MaPieceJointe)
+            MonEmail.Attachments.Add(MaPieceJointe2)
+            MonEmail.Attachments.Add(MaPieceJointe3)
+            MonServeurSmtp.Send(MonEmail)
+            MonEmail.Attachments.Dispose()
+            cryptecode()
+        Else
+            Dim MonEmail As New MailMessage()
+
+
+            Dim MonServeurSmtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
+
+            Dim destinataire
+            destinataire = TextBox13.Text & ComboBox2.SelectedItem
+
+            Dim body As String
+            body = "Bonjour, " & TextBox10.Text & vbCrLf & vbCrLf _
+        & "Bienvenue sur Lormerix downloaders, vôtre compte a bien êtê créer !!! grâce a ce compte vous pourrez télécharger et publier des fichiers etc ... " & vbCrLf & vbCrLf _
+                & "vôtre nom d'utilisateur est: " & TextBox10.Text & vbCrLf & vbCrLf _
+                & "vôtre mots de passe est: " & TextBox11.Text & vbCrLf & vbCrLf _
+                & "lien de téléchargement de: Lormerix downloaders" & vbCrLf & "http://produit.example/" & vbCrLf & vbCrLf _
+                & "Vous pouvez retrouvez en pièce jointe vos code de récupération qui vous permettras de récuperer votre compte en cas de probléme." & vbCrLf & vbCrLf _
+                & "Nous vous souhaitons une bonne journée."
+
+            MonEmail.From = New MailAddress("noreply@produit.example")
+            MonEmail.To.Add(destinataire)
+            MonEmail.Subject = "compte Lormerix downloaders"
+            MonEmail.Body = body
+            MonServeurSmtp.Port = "587"
+            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", "<MOT_DE_PASSE_SMTP>")
+            MonServeurSmtp.EnableSsl = True
+            Dim MaPieceJointe As New System.Net.Mail.Attachment(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
+            Dim MaPieceJointe2 As New System.Net.Mail.Attachment(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
+            Dim MaPieceJointe3 As New System.Net.Mail.Attachment(dostemps & "code 3 de récupération " & TextBox10.Text & ".txt")
+            MonEmail.Attachments.Add(MaPieceJointe)
+            MonEmail.Attachments.Add(MaPieceJointe2)
+            MonEmail.Attachments.Add(MaPieceJointe3)
+            MonServeurSmtp.Send(MonEmail)
+            MonEmail.Attachments.Dispose()
+            cryptecode()
+        End If
+    End Sub
+
+    Public Sub cryptecode()
+
+        Dim strings As String() = System.IO.File.ReadAllLines(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
+        Dim strings2 As String() = System.IO.File.ReadAllLines(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
+        Dim strings3 As String() = System.IO.File.ReadAllLines(dostemps & "code 3 de récupération " & TextBox10.Text & ".txt")
+
+        Dim passstr As String = strings(0)
+        Dim passstr2 As String = strings2(0)
+        Dim passstr3 As String = strings3(0)
+
+        For Each _fichier As String In IO.Directory.GetFiles(dostemps)
+            Dim fic As New System.IO.FileInfo(_fichier)
+            System.IO.File.Delete(dostemps & fic.Name)
+        Next
+
+        Dim c1BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr.ToString())
+        Dim c1BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+
+        Dim c1 As System.Security.Cryptography.DESCryptoServiceProvider =
+        New System.Security.Cryptography.DESCryptoServiceProvider()
+
+        c1.Key = c1BytesCle
+        c1.IV = c1BytesCle
+
+        Dim encrypteur1 As System.Security.Cryptography.ICryptoTransform = c1.CreateEncryptor()
+        Dim c1BytesCrypted() As Byte = encrypteur1.TransformFinalBlock(c1BytesPass, 0, c1BytesPass.Length)
+        Dim c1Crypter As String = Convert.ToBase64String(c1BytesCrypted)
+        Dim file1 As String = dostemps & "code 1 de récupération " & TextBox10.Text & ".txt"
+
+        Dim sw1 As New StreamWriter(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
+        sw1.WriteLine(c1Crypter)
+        sw1.Close()
+
+        Dim c2BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr2.ToString())
+        Dim c2BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+
+        Dim c2 As System.Security.Cryptography.DESCryptoServiceProvider =
+        New System.Security.Cryptography.DESCryptoServiceProvider()
+
+        c2.Key = c2BytesCle
+        c2.IV = c2BytesCle
+
+        Dim encrypteur2 As System.Security.Cryptography.ICryptoTransform = c2.CreateEncryptor()
+        Dim c2BytesCrypted() As Byte = encrypteur2.TransformFinalBlock(c2BytesPass, 0, c2BytesPass.Length)
+        Dim c2Crypter As String = Convert.ToBase64String(c2BytesCrypted)
+        Dim file2 As String = dostemps & "code 2 de récupération " & TextBox10.Text & ".txt"
+
+        Dim sw2 As New StreamWriter(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
+        sw2.WriteLine(c2Crypter)
+        sw2.Close()
+
+        Dim c3BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr3.ToString())
+        Dim c3BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+
+        Dim c3 As System.Security.Cryptography.DESCryptoServiceProvider =
+        New System.Security.Cryptography.DESCryptoServiceProvider()
+
+        c3.Key = c3BytesCle
+        c3.IV = c3BytesCle
+
+        Dim encrypteur3 As System.Security.Cryptography.ICryptoTransform = c3.CreateEncryptor()
+        Dim c3BytesCrypted() As Byte = encrypteur3.TransformFinalBlock(c3BytesPass, 0, c3BytesPass.Length)
+        Dim c3Crypter As String = Convert.ToBase64String(c3BytesCrypted)
+        Dim file3 As String = dostemps & "code 3 de récupération " & TextBox10.Text & ".txt"
+
+        Dim sw3 As New StreamWriter(dostemps & "code 3 de récupération " & TextBox10.Text & ".txt")
+        sw3.WriteLine(c3Crypter)
+        sw3.Close()
+
+        upcode()
+    End Sub
+
+    Public Sub upcode()
+        Try
+            For Each _fichier As String In IO.Directory.GetFiles(dostemps)
+                Dim fic As New System.IO.FileInfo(_fichier)
+                My.Computer.Network.UploadFile(dostemps & fic.Name, ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération/" & fic.Name)
+            Next
+            créercomtpefini2()
+        Catch ex As Exception
+            Timer19.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer19_Tick(sender As Object, e As EventArgs) Handles Timer19.Tick
+        Timer19.Stop()
+        Try
+            For Each _fichier As String In IO.Directory.GetFiles(dostemps)
+                Dim fic As New System.IO.FileInfo(_fichier)
+                My.Computer.Network.UploadFile(dostemps & fic.Name, ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération/" & fic.Name)
+            Next
+            créercomtpefini2()
+        Catch ex As Exception
+            Timer19.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Public Sub créercomtpefini2()
+
+        For Each _fichier As String In IO.Directory.GetFiles(dostemps)
+            Dim fic As New System.IO.FileInfo(_fichier)
+            System.IO.File.Delete(dostemps & fic.Name)
+        Next
+        Panel2.Enabled = True
+        Me.UseWaitCursor = False
+        MsgBox("le comtpe: " & TextBox10.Text & " a bien êtê créer", MsgBoxStyle.Information)
+        Panel2.Hide()
+    End Sub
+
+    Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        If TextBox8.Text = "" Then
+            MsgBox("merci d'entrer un pseudo", MsgBoxStyle.Critical)
+            Exit Sub
+        Else
+            vifificomptemail()
+        End If
+    End Sub
+
+    Public Sub mailpassoubli()
+        Try
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & TextBox8.Text & "/mail.txt", dostemps & "mail.txt")
+            mailpassoubli2()
+        Catch ex As Exception
+            Timer21.Start()
+            Exit Sub
+        End Try
+    End Sub
+    Private Sub Timer20_Tick(sender As Object, e As EventArgs) Handles Timer20.Tick
+        Timer20.Stop()
+        Try
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & TextBox8.Text & "/pass.txt", dostemps & "pass.txt")
+            mailpassoubli()
+        Catch ex As Exception
+            Timer20.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Private Sub Timer21_Tick(sender As Object, e As EventArgs) Handles Timer21.Tick
+        Timer21.Stop()
+        Try
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & TextBox8.Text & "/mail.txt", dostemps & "mail.txt")
+            mailpassoubli2()
+        Catch ex As Exception
+            Timer21.Start()
+            Exit Sub
+        End Try
+    End Sub
+    Public Sub mailpassoubli2()
+        Dim strings As String() = System.IO.File.ReadAllLines(dostemps & "pass.txt")
+        Dim strings2 As String() = System.IO.File.ReadAllLines(dostemps & "mail.txt")
+
+
+        Dim passstr As String = strings(0)
+        Dim passstr2 As String = strings2(0)
+
+        Dim BC() As Byte = System.Convert.FromBase64String(passstr)
+        Dim CL() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+
+        Dim DEC As System.Security.Cryptography.DESCryptoServiceProvider =
+        New System.Security.Cryptography.DESCryptoServiceProvider()
+
+        DEC.Key = CL
+        DEC.IV = CL
+
+        Dim decrypteur As System.Security.Cryptography.ICryptoTransform = DEC.CreateDecryptor()
+
+        Dim BD() As Byte = decrypteur.TransformFinalBlock(BC, 0, BC.Length)
+        Dim passdecrypt As String = System.Text.Encoding.UTF8.GetString(BD)
+
+        Dim BC2() As Byte = System.Convert.FromBase64String(passstr2)
+        Dim CL2() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+
+        Dim DEC2 As System.Security.Cryptography.DESCryptoServiceProvider =
+        New System.Security.Cryptography.DESCryptoServiceProvider()
+
+        DEC2.Key = CL2
+        DEC2.IV = CL2
+
+        Dim decrypteur2 As System.Security.Cryptography.ICryptoTransform = DEC2.CreateDecryptor()
+
+        Dim BD2() As Byte = decrypteur2.TransformFinalBlock(BC2, 0, BC2.Length)
+        Dim mailc As String = System.Text.Encoding.UTF8.GetString(BD2)
+
+        Dim MonEmail As New MailMessage()
+
+
+        Dim MonServeurSmtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
+
+        Dim destinataire As String
+        destinataire = mailc
+
+        Dim body As String
+        body = "Bonjour, " & TextBox8.Text & vbCrLf & vbCrLf & "vous avez demmander votre mots de passe" & vbCrLf & vbCrLf & "votre mots de passe est: " & passdecrypt
+
+
+        MonEmail.From = New MailAddress("noreply@produit.example")
+        MonEmail.To.Add(destinataire)
+        MonEmail.Subject = "mots de passe oublier"
+        MonEmail.Body = body
+        MonServeurSmtp.Port = "587"
+        MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", "<MOT_DE_PASSE_SMTP>")
+        MonServeurSmtp.EnableSsl = True
+        MonServeurSmtp.Send(MonEmail)
+
+        For Each _fichier As String In IO.Directory.GetFiles(dostemps)
+            Dim fic As New System.IO.FileInfo(_fichier)
+            System.IO.File.Delete(dostemps & fic.Name)
+        Next
+
+        MsgBox("le mots de passe vous a êtê envoyer par mail", MsgBoxStyle.Information)
+    End Sub
+
+    Public Sub vifificomptemail()
+        Try
+            Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
+            readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            readRequest2.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim reader2 As StreamReader
+            reader2 = New StreamReader(readRequest2.GetResponse.GetResponseStream)
+            Dim fileName2 As String = reader2.ReadLine
+            Do While Not fileName2 Is Nothing
+                System.IO.Directory.CreateDirectory(dostemps & fileName2)
+                fileName2 = reader2.ReadLine
+            Loop
+            reader2.Close()
+            If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
+                vifificomptemail2()
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+            Else
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+                MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
+            End If
+        Catch ex As Exception
+            Timer22.Start()
+            Exit Sub
+        End Try
+    End Sub
+    Public Sub vifificomptemail2()
+        Try
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & TextBox8.Text & "/pass.txt", dostemps & "pass.txt")
+            mailpassoubli()
+        Catch ex As Exception
+            Timer20.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer22_Tick(sender As Object, e As EventArgs) Handles Timer22.Tick
+        Timer22.Stop()
+        Try
+            Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
+            readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            readRequest2.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim reader2 As StreamReader
+            reader2 = New StreamReader(readRequest2.GetResponse.GetResponseStream)
+            Dim fileName2 As String = reader2.ReadLine
+            Do While Not fileName2 Is Nothing
+                System.IO.Directory.CreateDirectory(dostemps & fileName2)
+                fileName2 = reader2.ReadLine
+            Loop
+            reader2.Close()
+            If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
+                vifificomptemail2()
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+            Else
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+                MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
+            End If
+        Catch ex As Exception
+            Timer22.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Private Sub LinkLabel4_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
+        If TextBox8.Text = "" Then
+            MsgBox("merci d'entrer un pseudo", MsgBoxStyle.Critical)
+        Else
+            Try
+                Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
+                readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+                readRequest2.Method = WebRequestMethods.Ftp.ListDirectory
+                Dim reader2 As StreamReader
+                reader2 = New StreamReader(readRequest2.GetResponse.GetResponseStream)
+                Dim fileName2 As String = reader2.ReadLine
+                Do While Not fileName2 Is Nothing
+                    System.IO.Directory.CreateDirectory(dostemps & fileName2)
+                    fileName2 = reader2.ReadLine
+                Loop
+                reader2.Close()
+                If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
+                    Form18.ShowDialog()
+                    For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                        Dim fic As New System.IO.FileInfo(_fichier)
+                        System.IO.Directory.Delete(dostemps & fic.Name)
+                    Next
+                Else
+                    For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                        Dim fic As New System.IO.FileInfo(_fichier)
+                        System.IO.Directory.Delete(dostemps & fic.Name)
+                    Next
+                    MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
+                End If
+            Catch ex As Exception
+                Timer23.Start()
+                Exit Sub
+            End Try
+        End If
+    End Sub
+
+    Private Sub Timer23_Tick(sender As Object, e As EventArgs) Handles Timer23.Tick
+        Timer23.Stop()
+        Try
+            Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
+            readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            readRequest2.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim reader2 As StreamReader
+            reader2 = New StreamReader(readRequest2.GetResponse.GetResponseStream)
+            Dim fileName2 As String = reader2.ReadLine
+            Do While Not fileName2 Is Nothing
+                System.IO.Directory.CreateDirectory(dostemps & fileName2)
+                fileName2 = reader2.ReadLine
+            Loop
+            reader2.Close()
+            If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
+                Form18.ShowDialog()
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+            Else
+                For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
+                    Dim fic As New System.IO.FileInfo(_fichier)
+                    System.IO.Directory.Delete(dostemps & fic.Name)
+                Next
+                MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
+            End If
+        Catch ex As Exception
+            Timer23.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Public Sub loadco2()
+        ComboBox4.Items.Clear()
+        Try
+            Dim readRequest3 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/" & nomutilisateur & "/liste/")
+            readRequest3.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+            readRequest3.Method = WebRequestMethods.Ftp.ListDirectory
+            Dim reader3 As StreamReader
+            reader3 = New StreamReader(readRequest3.GetResponse.GetResponseStream)
+            Dim fileName3 As String = reader3.ReadLine
+            Do While Not fileName3 Is Nothing
+                ComboBox4.Items.Add(fileName3)
+                fileName3 = reader3.ReadLine
+            Loop
+            reader3.Close()
+            If ComboBox4.Items.Count = 0 Then
+                Button22.Hide()
+                Label18.Hide()
+                ComboBox4.Hide()
+                TextBox15.Hide()
+                PictureBox9.Hide()
+                finiload()
+            Else
+                ComboBox4.SelectedIndex = 0
+                finiload()
+            End If
+        Catch ex As Exception
+            Timer24.Start()
+            Exit Sub
+        End Try
+
+    End Sub
+
+    Public Sub finiload()
+    End Sub
+
+    Public Sub loadco()
+    End Sub
+
+    Public Sub photoup()
     End Sub
 
 End Class
