@@ -42,6 +42,9 @@ Partial Public Class Form2
         End Try
     End Sub
 
+    Public Sub finiload()
+    End Sub
+
 
     Friend WithEvents Button21 As Button
     Friend WithEvents Timer28 As System.Windows.Forms.Timer
@@ -704,6 +707,9 @@ Partial Public Class Form2
         End Try
     End Sub
 
+    Public Sub photoup()
+    End Sub
+
     Friend WithEvents TextBox8 As TextBox
     Friend WithEvents Panel2 As Panel
     Friend WithEvents ComboBox2 As ComboBox
@@ -1241,6 +1247,9 @@ Partial Public Class Form2
 
     End Sub
 
+    Public Sub loadco()
+    End Sub
+
     Public Sub loadco2()
         ComboBox4.Items.Clear()
         Try
@@ -1271,15 +1280,6 @@ Partial Public Class Form2
             Exit Sub
         End Try
 
-    End Sub
-
-    Public Sub finiload()
-    End Sub
-
-    Public Sub loadco()
-    End Sub
-
-    Public Sub photoup()
     End Sub
 
 End Class

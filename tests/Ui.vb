@@ -1,0 +1,62 @@
+' Test helper: answers the dialogs the program opens (MsgBox and other modal forms) and runs the
+' message loop while a job works.
+Public Module Ui
+    ''' <summary>Texts of the message boxes answered since the last Reset.</summary>
+    Public Messages As New List(Of String)
+    ''' <summary>How the next message boxes are answered.</summary>
+    Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>Called once for every other modal form that opens; it should close it.</summary>
+    Public OnDialog As Action(Of Form)
+
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private WithEvents watcher As New Timer With {.Interval = 100}
+
+    Public Sub Reset(Optional answer As DialogResult = DialogResult.OK)
+        Messages.Clear()
+        seen.Clear()
+        Ui.Answer = answer
+        OnDialog = Nothing
+        watcher.Start()
+    End Sub
+
+    Private Sub watcher_Tick(sender As Object, e As EventArgs) Handles watcher.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(String.Join(" | ", f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                    Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                f.DialogResult = Answer
+            ElseIf seen.Add(f) AndAlso OnDialog IsNot Nothing Then
+                OnDialog(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs the message loop until done() is true; False after the time is out.</summary>
+    Public Function WaitFor(done As Func(Of Boolean), Optional seconds As Double = 20) As Boolean
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        Do Until done()
+            If DateTime.Now > limit Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>The program's own form instances (My.Forms of Sysaria).</summary>
+    Friend ReadOnly Property Forms As Global.Sysaria.My.MyProject.MyForms
+        Get
+            Return Global.Sysaria.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Function Mailbox() As String
+        Return File.ReadAllText(Path.Combine(StubRoot, "mailbox.txt"))
+    End Function
+
+    Public ReadOnly Property StubRoot As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("SYSARIA_STUBS"), "/tmp/sysaria-stubs")
+        End Get
+    End Property
+End Module
