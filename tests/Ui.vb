@@ -54,6 +54,35 @@ Public Module Ui
         Return File.ReadAllText(Path.Combine(StubRoot, "mailbox.txt"))
     End Function
 
+    ''' <summary>The member's folder on the FTP stand-in (the site's utilisateur folder).</summary>
+    Public Function MemberDir(pseudo As String) As String
+        Return Path.Combine(StubRoot, "www", "lormerix downloaders", "utilisateur", pseudo)
+    End Function
+
+    ''' <summary>Puts a member on the stand-in as the account creation leaves it.</summary>
+    Public Sub SeedMember(pseudo As String, pass As String, mail As String, Optional admin As Integer = 0)
+        Dim d = MemberDir(pseudo)
+        Directory.CreateDirectory(Path.Combine(d, "liste"))
+        Directory.CreateDirectory(Path.Combine(d, "code de récupération"))
+        For Each n In {"vérification", "money", "level", "XP", "up"}
+            File.WriteAllText(Path.Combine(d, n & ".txt"), "0" & vbCrLf)
+        Next
+        File.WriteAllText(Path.Combine(d, "admin.txt"), admin & vbCrLf)
+        File.WriteAllText(Path.Combine(d, "pass.txt"), Des(pass) & vbCrLf)
+        File.WriteAllText(Path.Combine(d, "mail.txt"), Des(mail) & vbCrLf)
+        Using b As New Drawing.Bitmap(8, 8)
+            b.Save(Path.Combine(d, "photo.png"), Drawing.Imaging.ImageFormat.Png)
+        End Using
+    End Sub
+
+    ''' <summary>DES + base64 with the program's key, as the server's pass, mail and code files hold them.</summary>
+    Public Function Des(text As String) As String
+        Dim key = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
+        Dim c As New Security.Cryptography.DESCryptoServiceProvider With {.Key = key, .IV = key}
+        Dim b = System.Text.Encoding.UTF8.GetBytes(text)
+        Return Convert.ToBase64String(c.CreateEncryptor().TransformFinalBlock(b, 0, b.Length))
+    End Function
+
     Public ReadOnly Property StubRoot As String
         Get
             Return If(Environment.GetEnvironmentVariable("SYSARIA_STUBS"), "/tmp/sysaria-stubs")
