@@ -10,6 +10,17 @@ Public Class ChromeTabcontrol
         DrawMode = TabDrawMode.OwnerDrawFixed
     End Sub
 
+    ' Mono keeps the selected index when the selected tab is removed and leaves hidden the page
+    ' that takes its place (TabPage6 removed in Form2_Load): select that page again so it shows.
+    Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
+        MyBase.OnControlRemoved(e)
+        Dim i = SelectedIndex
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso IsHandleCreated AndAlso e.Control.Visible AndAlso i >= 0 AndAlso i < TabCount Then
+            SelectedIndex = -1
+            SelectedIndex = i
+        End If
+    End Sub
+
     Protected Overrides Sub OnMouseEnter(e As EventArgs)
         MyBase.OnMouseEnter(e)
         State = MouseState.Over : Invalidate()
