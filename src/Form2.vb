@@ -43,6 +43,77 @@ Partial Public Class Form2
     End Sub
 
     Public Sub finiload()
+        If IO.File.Exists(setting) Then
+            Dim fichierset() As String = IO.File.ReadAllLines(setting)
+            ChromeCheckbox1.Checked = (fichierset(0) = 1)
+            ChromeCheckbox2.Checked = (fichierset(1) = 1)
+            ChromeCheckbox3.Checked = (fichierset(2) = 1)
+            ChromeCheckbox5.Checked = (fichierset(3) = 1)
+        End If
+        ChromeCheckbox3.Enabled = ChromeCheckbox2.Checked
+
+        If IO.File.Exists(setting2) Then
+            Dim fichierset2() As String = IO.File.ReadAllLines(setting2)
+            dosier = fichierset2(0)
+            If dosier = 1 Then
+                dosier2 = fichierset2(1)
+            End If
+        End If
+        If dosier = 1 Then
+            Label17.Text = "dossier de téléchargement: " & dosier2
+        Else
+            Label17.Text = "dossier de téléchargement: par défaut"
+        End If
+
+        If IO.File.Exists(setting3) Then
+            set2 = IO.File.ReadAllLines(setting3)(0)
+        End If
+        ChromeCheckbox4.Checked = (set2 = 1)
+    End Sub
+
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+            dosier = 1
+            dosier2 = FolderBrowserDialog1.SelectedPath
+            Label17.Text = "dossier de téléchargement: " & dosier2
+        End If
+    End Sub
+
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        dosier = 0
+        dosier2 = ""
+        Label17.Text = "dossier de téléchargement: par défaut"
+    End Sub
+
+    Private Sub ChromeCheckbox2_Click(sender As Object, e As EventArgs) Handles ChromeCheckbox2.Click
+        ChromeCheckbox3.Enabled = ChromeCheckbox2.Checked
+    End Sub
+
+    Private Sub ChromeCheckbox4_Click(sender As Object, e As EventArgs) Handles ChromeCheckbox4.Click
+        If ChromeCheckbox4.Checked = True Then
+            set2 = 1
+        Else
+            set2 = 0
+        End If
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        Try
+            Dim clien As New WebClient
+            Dim versionserveur = clien.DownloadString("http://updates.example/lormerix downloaders/version.txt").Trim()
+
+            If New System.Version(versionserveur) > New System.Version(version) Then
+                Form14.Show()
+            Else
+                Button8.Text = "aucune mis a jour disponible"
+                Button8.Enabled = False
+                Timer1.Start()
+            End If
+        Catch ex As Exception
+            Button8.Text = "vous n'êtes pas connectera internet"
+            Button8.Enabled = False
+            Timer1.Start()
+        End Try
     End Sub
 
 
