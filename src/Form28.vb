@@ -1,4 +1,3 @@
 Public Class Form28
-    Inherits System.Windows.Forms.Form
 
 End Class

@@ -1,5 +1,8 @@
+''' <summary>
+''' Prize of a calendar day: Form38 fills Label1 and Label2 and shows it with ShowDialog.
+''' </summary>
 Public Class Form39
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents Label1 As New Label
-    Friend WithEvents Label2 As New Label
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
 End Class
