@@ -67,6 +67,7 @@ Public Class Form41
 
         'Envoyer l'e-mail
         MySmtpClient.Send(MyMailMessage)
+        Form32.supprimer()
         Close()
     End Sub
 End Class
