@@ -3,7 +3,9 @@
 ' on the console and in update.log beside it.
 Module Updater
     Sub Main()
-        Dim here As String = AppDomain.CurrentDomain.BaseDirectory
+        ' Its own folder from its full path: under Mono the program starts it by a backslash path
+        ' that BaseDirectory does not resolve (MONO_IOMAP makes GetFullPath turn it into "/").
+        Dim here As String = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(Environment.GetCommandLineArgs()(0)))
         Dim appli As String = System.IO.File.ReadAllLines(System.IO.Path.Combine(here, "appli.txt"))(0)
         Dim message As String = "would install " & System.IO.Path.Combine(here, "Lormerix downloaders.exe") & " into " & appli
         Console.WriteLine(message)
