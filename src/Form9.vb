@@ -64,6 +64,9 @@ Public Class Form9
             Case MsgBoxResult.Yes
                 ' Disposing releases the file lock, so the delete below can succeed.
                 PictureBox4.Image.Dispose()
+                ' A disposed image left in the box fails to paint when the message box below disables
+                ' this form.
+                PictureBox4.Image = Nothing
                 System.IO.File.Delete(dostemps & "\imges\" & Form7.ListBox1.SelectedItem)
                 ' The list is rebuilt from the folder, so it matches the files on disk, and Label8
                 ' receives the new count.
@@ -84,6 +87,6 @@ Public Class Form9
     ''' Releases the lock on the file of the image still shown.
     ''' </summary>
     Private Sub Form9_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
-        PictureBox4.Image.Dispose()
+        PictureBox4.Image?.Dispose()
     End Sub
 End Class
