@@ -1282,4 +1282,269 @@ Partial Public Class Form2
 
     End Sub
 
+    Private Sub Timer24_Tick(sender As Object, e As EventArgs) Handles Timer24.Tick
+        Timer24.Stop()
+        loadco2()
+    End Sub
+
+    ' The list shown in ListBox1, the online file the steps below work on, and what the up.txt
+    ' step adds and then says.
+    Private listeaffichée As String = ""
+    Private fichierenligne As String = ""
+    Private upplus As Integer = 0
+    Private upmessage As String = ""
+
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
+        Form21.ShowDialog()
+    End Sub
+
+    Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
+        afficherliste()
+    End Sub
+
+    Public Sub afficherliste()
+        ListBox1.Items.Clear()
+        Try
+            listeaffichée = ComboBox4.SelectedItem
+            For Each fichier In listeftp(ipserver & "utilisateur/" & nomutilisateur & "/liste/" & listeaffichée & "/")
+                ListBox1.Items.Add(fichier)
+            Next
+        Catch ex As Exception
+            Timer25.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer25_Tick(sender As Object, e As EventArgs) Handles Timer25.Tick
+        Timer25.Stop()
+        afficherliste()
+    End Sub
+
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
+        Dim répense As MsgBoxResult
+        répense = MsgBox("voulez vous vraiment supprimer la liste: " & ComboBox4.SelectedItem & " et ses fichiers ?", MsgBoxStyle.YesNo)
+        If répense = MsgBoxResult.Yes Then
+            supprimerliste()
+        End If
+    End Sub
+
+    Public Sub supprimerliste()
+        Try
+            Dim dossier As String = ipserver & "utilisateur/" & nomutilisateur & "/liste/" & ComboBox4.SelectedItem
+            Dim fichiers = listeftp(dossier & "/")
+            For Each fichier In fichiers
+                supprimerdossier(dossier & "/" & fichier)
+            Next
+            commandeftp(dossier, WebRequestMethods.Ftp.RemoveDirectory)
+            ListBox1.Items.Clear()
+            ' up.txt counts the member's online files, so it loses the files of the list.
+            upplus = -fichiers.Count
+            upmessage = "la liste: " & ComboBox4.SelectedItem & " a bien êtê supprimer"
+            modifup()
+            loadco2()
+        Catch ex As Exception
+            Timer26.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer26_Tick(sender As Object, e As EventArgs) Handles Timer26.Tick
+        Timer26.Stop()
+        supprimerliste()
+    End Sub
+
+    Private Sub TextBox15_Click(sender As Object, e As EventArgs) Handles TextBox15.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox15.Text = OpenFileDialog1.FileName
+        End If
+    End Sub
+
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
+        Form7.ShowDialog()
+    End Sub
+
+    Private Sub PictureBox9_Click(sender As Object, e As EventArgs) Handles PictureBox9.Click
+        If TextBox15.Text = "choisir un fichier" Then
+            MsgBox("merci de choisir un fichier", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        fichierenligne = IO.Path.GetFileName(TextBox15.Text)
+        misenligne()
+    End Sub
+
+    Public Sub misenligne()
+        Try
+            commandeftp(ipserver & "utilisateur/" & nomutilisateur & "/liste/" & ComboBox4.SelectedItem & "/" & fichierenligne, WebRequestMethods.Ftp.MakeDirectory)
+            misenligne2()
+        Catch ex As Exception
+            Timer27.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer27_Tick(sender As Object, e As EventArgs) Handles Timer27.Tick
+        Timer27.Stop()
+        misenligne()
+    End Sub
+
+    Public Sub misenligne2()
+        Try
+            Dim dossier As String = ipserver & "utilisateur/" & nomutilisateur & "/liste/" & ComboBox4.SelectedItem & "/" & fichierenligne & "/"
+            My.Computer.Network.UploadFile(TextBox15.Text, dossier & fichierenligne)
+
+            ' The images of Form7 become image1.png to imageN.png, in the order Form7 lists them.
+            IO.Directory.CreateDirectory(dostemps & "\imges\")
+            Dim nimage As Integer = 0
+            For Each fichier In IO.Directory.GetFiles(dostemps & "\imges\")
+                nimage = nimage + 1
+                My.Computer.Network.UploadFile(fichier, dossier & "image" & nimage & ".png")
+            Next
+
+            Dim file1 = New System.IO.StreamWriter(dostemps & "image.txt")
+            file1.WriteLine(nimage)
+            file1.Close()
+            My.Computer.Network.UploadFile(dostemps & "image.txt", dossier & "image.txt")
+            IO.File.Delete(dostemps & "image.txt")
+
+            For Each fichier In IO.Directory.GetFiles(dostemps & "\imges\")
+                IO.File.Delete(fichier)
+            Next
+            TextBox15.Text = "choisir un fichier"
+
+            upplus = 1
+            upmessage = "le fichier: " & fichierenligne & " a bien êtê mis en ligne"
+            modifup()
+            afficherliste()
+        Catch ex As Exception
+            Timer28.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer28_Tick(sender As Object, e As EventArgs) Handles Timer28.Tick
+        Timer28.Stop()
+        misenligne2()
+    End Sub
+
+    ''' <summary>
+    ''' Adds upplus to the member's up.txt on the server, then says upmessage.
+    ''' </summary>
+    Public Sub modifup()
+        Try
+            IO.File.Delete(dostemps & "up.txt")
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/up.txt", dostemps & "up.txt")
+            Dim up As String() = IO.File.ReadAllLines(dostemps & "up.txt")
+            Dim file1 = New System.IO.StreamWriter(dostemps & "up.txt")
+            file1.WriteLine(CInt(up(0)) + upplus)
+            file1.Close()
+            My.Computer.Network.UploadFile(dostemps & "up.txt", ipserver & "utilisateur/" & nomutilisateur & "/up.txt")
+            IO.File.Delete(dostemps & "up.txt")
+            MsgBox(upmessage, MsgBoxStyle.Information)
+        Catch ex As Exception
+            Timer29.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer29_Tick(sender As Object, e As EventArgs) Handles Timer29.Tick
+        Timer29.Stop()
+        modifup()
+    End Sub
+
+    Private Sub TéléchargerLeFichierSelectionnezToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TéléchargerLeFichierSelectionnezToolStripMenuItem.Click
+        If ListBox1.SelectedItem Is Nothing Then
+            MsgBox("merci de selectionner un fichier", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        fichierenligne = ListBox1.SelectedItem
+        téléchargerfichier()
+    End Sub
+
+    Public Sub téléchargerfichier()
+        Try
+            Dim dossierdl As String = dldos
+            If dossierdl = "" Then
+                dossierdl = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            End If
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/liste/" & listeaffichée & "/" & fichierenligne & "/" & fichierenligne, dossierdl & "\" & fichierenligne, "", "", False, 100000, True)
+            MsgBox("le fichier: " & fichierenligne & " a bien êtê télécharger", MsgBoxStyle.Information)
+        Catch ex As Exception
+            Timer30.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer30_Tick(sender As Object, e As EventArgs) Handles Timer30.Tick
+        Timer30.Stop()
+        téléchargerfichier()
+    End Sub
+
+    Private Sub SupprimerLeFichierSelectionnezToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupprimerLeFichierSelectionnezToolStripMenuItem.Click
+        If ListBox1.SelectedItem Is Nothing Then
+            MsgBox("merci de selectionner un fichier", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        Dim répense As MsgBoxResult
+        répense = MsgBox("voulez vous vraiment supprimer le fichier: " & ListBox1.SelectedItem & " ?", MsgBoxStyle.YesNo)
+        If répense = MsgBoxResult.Yes Then
+            fichierenligne = ListBox1.SelectedItem
+            supprimerfichier()
+        End If
+    End Sub
+
+    Public Sub supprimerfichier()
+        Try
+            supprimerdossier(ipserver & "utilisateur/" & nomutilisateur & "/liste/" & listeaffichée & "/" & fichierenligne)
+            upplus = -1
+            upmessage = "le fichier: " & fichierenligne & " a bien êtê supprimer"
+            modifup()
+            afficherliste()
+        Catch ex As Exception
+            Timer13.Start()
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub Timer13_Tick(sender As Object, e As EventArgs) Handles Timer13.Tick
+        Timer13.Stop()
+        supprimerfichier()
+    End Sub
+
+    ''' <summary>
+    ''' The names in an FTP folder (its address ends with "/").
+    ''' </summary>
+    Public Function listeftp(dossier As String) As List(Of String)
+        Dim readRequest4 As FtpWebRequest = FtpWebRequest.Create(dossier)
+        readRequest4.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+        readRequest4.Method = WebRequestMethods.Ftp.ListDirectory
+        Dim reader4 As StreamReader
+        reader4 = New StreamReader(readRequest4.GetResponse.GetResponseStream)
+        Dim noms As New List(Of String)
+        Dim fileName4 As String = reader4.ReadLine
+        Do While Not fileName4 Is Nothing
+            noms.Add(fileName4)
+            fileName4 = reader4.ReadLine
+        Loop
+        reader4.Close()
+        Return noms
+    End Function
+
+    Public Sub commandeftp(chemin As String, commande As String)
+        Dim ftpRequest As FtpWebRequest = CType(FtpWebRequest.Create(chemin), FtpWebRequest)
+        ftpRequest.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
+        ftpRequest.Method = commande
+        Dim response As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+        response.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes one online file's folder (address without the final "/") and the files in it.
+    ''' </summary>
+    Public Sub supprimerdossier(dossier As String)
+        For Each fichier In listeftp(dossier & "/")
+            commandeftp(dossier & "/" & fichier, WebRequestMethods.Ftp.DeleteFile)
+        Next
+        commandeftp(dossier, WebRequestMethods.Ftp.RemoveDirectory)
+    End Sub
+
 End Class
