@@ -488,7 +488,7 @@ Partial Public Class Form2
             Dim encrypteur2 As ICryptoTransform
             Dim tableauCryptage2() As Byte
             encrypteur2 = DES.CreateEncryptor()
-            tableauCryptage2 = encrypteur.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
+            tableauCryptage2 = encrypteur2.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
             res2 = Convert.ToBase64String(tableauCryptage2)
 
             Dim file8 = New System.IO.StreamWriter(dostemps & "mail.txt")
@@ -507,7 +507,7 @@ Partial Public Class Form2
             Dim encrypteur2 As ICryptoTransform
             Dim tableauCryptage2() As Byte
             encrypteur2 = DES.CreateEncryptor()
-            tableauCryptage2 = encrypteur.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
+            tableauCryptage2 = encrypteur2.TransformFinalBlock(sourceBytes2, 0, sourceBytes2.Length)
             res2 = Convert.ToBase64String(tableauCryptage2)
 
             Dim file8 = New System.IO.StreamWriter(dostemps & "mail.txt")
