@@ -708,6 +708,144 @@ Partial Public Class Form2
     End Sub
 
     Public Sub photoup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "photo.png", ipserver & "utilisateur/" & TextBox10.Text & "/photo.png")
+            IO.File.Delete(dostemps & "photo.png")
+
+            levelup()
+        Catch ex As Exception
+            Timer10.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer10_Tick(sender As Object, e As EventArgs) Handles Timer10.Tick
+        Timer10.Stop()
+        photoup()
+    End Sub
+
+    Public Sub levelup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "level.txt", ipserver & "utilisateur/" & TextBox10.Text & "/level.txt")
+            IO.File.Delete(dostemps & "level.txt")
+
+            XPup()
+        Catch ex As Exception
+            Timer11.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer11_Tick(sender As Object, e As EventArgs) Handles Timer11.Tick
+        Timer11.Stop()
+        levelup()
+    End Sub
+
+    Public Sub XPup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "XP.txt", ipserver & "utilisateur/" & TextBox10.Text & "/XP.txt")
+            IO.File.Delete(dostemps & "XP.txt")
+
+            upup()
+        Catch ex As Exception
+            Timer12.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer12_Tick(sender As Object, e As EventArgs) Handles Timer12.Tick
+        Timer12.Stop()
+        XPup()
+    End Sub
+
+    Public Sub upup()
+        Try
+            My.Computer.Network.UploadFile(dostemps & "up.txt", ipserver & "utilisateur/" & TextBox10.Text & "/up.txt")
+            IO.File.Delete(dostemps & "up.txt")
+
+            codecréer()
+        Catch ex As Exception
+            Timer14.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer14_Tick(sender As Object, e As EventArgs) Handles Timer14.Tick
+        Timer14.Stop()
+        upup()
+    End Sub
+
+    Public Sub codecréer()
+        'trois code de récupération aléatoire, envoyer par mail puis crypter par cryptecode
+        Dim caractère As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789"
+        Dim aléatoire As New Random
+
+        For i As Integer = 1 To 3
+            Dim code As String = ""
+            For j As Integer = 1 To 10
+                code = code & caractère(aléatoire.Next(caractère.Length))
+            Next
+
+            Dim sw As New StreamWriter(dostemps & "code " & i & " de récupération " & TextBox10.Text & ".txt")
+            sw.WriteLine(code)
+            sw.Close()
+        Next
+
+        mailenvoie()
+    End Sub
+
+    Public Sub mailenvoie()
+        Try
+            mailcréer()
+        Catch ex As Exception
+            Timer15.Start()
+
+        End Try
+    End Sub
+
+    Private Sub Timer15_Tick(sender As Object, e As EventArgs) Handles Timer15.Tick
+        Timer15.Stop()
+        mailenvoie()
+    End Sub
+
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
+        If TextBox10.Text = "" Then
+            MsgBox("merci d'entrer un pseudo", MsgBoxStyle.Critical)
+        ElseIf TextBox11.Text = "" Then
+            MsgBox("merci d'entrer un mots de passe", MsgBoxStyle.Critical)
+        ElseIf TextBox13.Text = "" Then
+            MsgBox("merci d'entrer une adresse mail", MsgBoxStyle.Critical)
+        Else
+            vérificompte()
+        End If
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        ComboBox2.Hide()
+        TextBox14.Show()
+    End Sub
+
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
+        If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
+            PictureBox7.Image = Image.FromFile(OpenFileDialog2.FileName)
+        End If
+    End Sub
+
+    Private Sub PictureBox10_Click(sender As Object, e As EventArgs) Handles PictureBox10.Click
+        Timer16.Start()
+    End Sub
+
+    Private Sub PictureBox11_Click(sender As Object, e As EventArgs) Handles PictureBox11.Click
+        Dim file1 = New System.IO.StreamWriter(connecter)
+        file1.WriteLine(0)
+        file1.Close()
+
+        nomutilisateur = ""
+        ChromeTabcontrol1.TabPages.Remove(TabPage6)
+    End Sub
+
+    Private Sub PictureBox12_Click(sender As Object, e As EventArgs) Handles PictureBox12.Click
+        loadco()
     End Sub
 
     Friend WithEvents TextBox8 As TextBox
@@ -1248,6 +1386,24 @@ Partial Public Class Form2
     End Sub
 
     Public Sub loadco()
+        Try
+            Dim clien As New WebClient
+            Dim photo() As Byte = clien.DownloadData(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/photo.png")
+            PictureBox8.Image = Image.FromStream(New MemoryStream(photo))
+
+            Dim money = clien.DownloadString(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt")
+            Dim XP = clien.DownloadString(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt")
+            Dim level = clien.DownloadString(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/level.txt")
+            Dim up = clien.DownloadString(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/up.txt")
+
+            Label16.Text = "PB'S: " & money.Trim() & "    XP: " & XP.Trim() & "    niveau: " & level.Trim() & vbCrLf & "fichier en ligne: " & up.Trim()
+
+            loadco2()
+        Catch ex As Exception
+            Form1.NotifyIcon1.BalloonTipTitle = "compte"
+            Form1.NotifyIcon1.BalloonTipText = "vous n'êtes pas connectera internet"
+            Form1.NotifyIcon1.ShowBalloonTip(1)
+        End Try
     End Sub
 
     Public Sub loadco2()
