@@ -122,9 +122,9 @@ Partial Class Form2
         '
         'ChromeTabcontrol1
         '
-        Me.ChromeTabcontrol1.Controls.Add(Me.TabPage6)
-        Me.ChromeTabcontrol1.Controls.Add(Me.TabPage2)
         Me.ChromeTabcontrol1.Controls.Add(Me.TabPage1)
+        Me.ChromeTabcontrol1.Controls.Add(Me.TabPage2)
+        Me.ChromeTabcontrol1.Controls.Add(Me.TabPage6)
         Me.ChromeTabcontrol1.Location = New System.Drawing.Point(4, 36)
         Me.ChromeTabcontrol1.SelectedIndex = 0
         Me.ChromeTabcontrol1.Name = "ChromeTabcontrol1"
