@@ -80,9 +80,9 @@ Public Class Form1
     Public Sub catalogue()
         Try
             ListView1.Items.Clear()
-            For Each membre In listeftp("utilisateur/")
-                For Each liste In listeftp("utilisateur/" & membre & "/liste/")
-                    For Each fichier In listeftp("utilisateur/" & membre & "/liste/" & liste & "/")
+            For Each membre In Form2.listeftp(ipserver & "utilisateur/")
+                For Each liste In Form2.listeftp(ipserver & "utilisateur/" & membre & "/liste/")
+                    For Each fichier In Form2.listeftp(ipserver & "utilisateur/" & membre & "/liste/" & liste & "/")
                         ListView1.Items.Add(New ListViewItem({fichier, liste, membre}))
                     Next
                 Next
@@ -96,21 +96,6 @@ Public Class Form1
         Timer1.Stop()
         catalogue()
     End Sub
-
-    Function listeftp(chemin As String) As List(Of String)
-        Dim noms As New List(Of String)
-        Dim requete As FtpWebRequest = FtpWebRequest.Create(ipserver & chemin)
-        requete.Credentials = New NetworkCredential("ftp_user", passftp)
-        requete.Method = WebRequestMethods.Ftp.ListDirectory
-        Dim lecteur As New StreamReader(requete.GetResponse.GetResponseStream)
-        Dim nom As String = lecteur.ReadLine
-        Do While Not nom Is Nothing
-            noms.Add(nom)
-            nom = lecteur.ReadLine
-        Loop
-        lecteur.Close()
-        Return noms
-    End Function
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click, ListView1.DoubleClick
         If ListView1.SelectedItems.Count = 0 Then

@@ -75,18 +75,9 @@ Public Class Form32
     ''' Called by Form41 once its mail is sent: the file's folder and its files leave the FTP server.
     ''' </summary>
     Public Sub supprimer()
-        Dim chemin As String = urldl.Replace(ipsite & "lormerix downloaders/", "") & "/"
+        Dim chemin As String = urldl.Replace(ipsite & "lormerix downloaders/", "")
         Try
-            For Each fichier In Form1.listeftp(chemin)
-                Dim requete As FtpWebRequest = FtpWebRequest.Create(ipserver & chemin & fichier)
-                requete.Credentials = New NetworkCredential("ftp_user", passftp)
-                requete.Method = WebRequestMethods.Ftp.DeleteFile
-                requete.GetResponse.Close()
-            Next
-            Dim requete2 As FtpWebRequest = FtpWebRequest.Create(ipserver & chemin)
-            requete2.Credentials = New NetworkCredential("ftp_user", passftp)
-            requete2.Method = WebRequestMethods.Ftp.RemoveDirectory
-            requete2.GetResponse.Close()
+            Form2.supprimerdossier(ipserver & chemin)
             Form1.catalogue()
             Me.Close()
         Catch ex As Exception
