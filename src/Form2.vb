@@ -912,6 +912,10 @@ Partial Public Class Form2
         file1.Close()
 
         nomutilisateur = ""
+        If Form1.PictureBox11.Image IsNot Nothing Then
+            Form1.PictureBox11.Image.Dispose()
+            Form1.PictureBox11.Image = Nothing
+        End If
         ChromeTabcontrol1.TabPages.Remove(TabPage6)
     End Sub
 

@@ -172,11 +172,13 @@ Public Class AccountTests
     End Sub
 
     <Test>
-    Public Sub LogOutRemovesTheMemberTab()
+    Public Sub LogOutRemovesTheMemberTabAndPhoto()
         Dim f = Form2Membre()
+        Ui.Forms.Form1.PictureBox11.Image = New Drawing.Bitmap(8, 8)
         Clic(f.PictureBox11)
         Assert.That(File.ReadAllLines(connecter)(0), [Is].EqualTo("0"))
         Assert.That(f.ChromeTabcontrol1.TabPages.Contains(f.TabPage6), [Is].False)
+        Assert.That(Ui.Forms.Form1.PictureBox11.Image, [Is].Null)
     End Sub
 
     ''' <summary>Form2 shown to nobody logged in, on its "compte" tab.</summary>
