@@ -63,6 +63,16 @@ Public Class Form1
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Releases the member's photo (doscompte\photo.png) before a login or after a log-out.
+    ''' </summary>
+    Public Sub enleverphoto()
+        If PictureBox11.Image IsNot Nothing Then
+            PictureBox11.Image.Dispose()
+            PictureBox11.Image = Nothing
+        End If
+    End Sub
+
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Timer2.Stop()
         misajour()

@@ -18,21 +18,7 @@ Public Class Form18
                 Dim clien As New WebClient
                 Dim code = clien.DownloadString(ipsite & "lormerix downloaders/utilisateur/" & Form2.TextBox8.Text & "/code de récupération/code " & i & " de récupération " & Form2.TextBox8.Text & ".txt")
 
-                Dim BC() As Byte = System.Convert.FromBase64String(code.Trim())
-                Dim CL() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
-
-                Dim DEC As System.Security.Cryptography.DESCryptoServiceProvider =
-                New System.Security.Cryptography.DESCryptoServiceProvider()
-
-                DEC.Key = CL
-                DEC.IV = CL
-
-                Dim decrypteur As System.Security.Cryptography.ICryptoTransform = DEC.CreateDecryptor()
-
-                Dim BD() As Byte = decrypteur.TransformFinalBlock(BC, 0, BC.Length)
-                Dim codedecrypt As String = System.Text.Encoding.UTF8.GetString(BD)
-
-                If codedecrypt = TextBox1.Text Then
+                If Form3.décrypter(code.Trim()) = TextBox1.Text Then
                     trouver = 1
                 End If
             Next

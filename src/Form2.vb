@@ -912,10 +912,7 @@ Partial Public Class Form2
         file1.Close()
 
         nomutilisateur = ""
-        If Form1.PictureBox11.Image IsNot Nothing Then
-            Form1.PictureBox11.Image.Dispose()
-            Form1.PictureBox11.Image = Nothing
-        End If
+        Form1.enleverphoto()
         ChromeTabcontrol1.TabPages.Remove(TabPage6)
     End Sub
 
@@ -1693,11 +1690,7 @@ Partial Public Class Form2
 
     Public Sub téléchargerfichier()
         Try
-            Dim dossierdl As String = dldos
-            If dossierdl = "" Then
-                dossierdl = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            End If
-            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/liste/" & listeaffichée & "/" & fichierenligne & "/" & fichierenligne, dossierdl & "\" & fichierenligne, "", "", False, 100000, True)
+            My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/liste/" & listeaffichée & "/" & fichierenligne & "/" & fichierenligne, dossiertéléchargement() & "\" & fichierenligne, "", "", False, 100000, True)
             MsgBox("le fichier: " & fichierenligne & " a bien êtê télécharger", MsgBoxStyle.Information)
         Catch ex As Exception
             Timer30.Start()
@@ -1758,6 +1751,16 @@ Partial Public Class Form2
         Loop
         reader4.Close()
         Return noms
+    End Function
+
+    ''' <summary>
+    ''' The download folder of the settings, My Documents when none is chosen.
+    ''' </summary>
+    Public Function dossiertéléchargement() As String
+        If dldos = "" Then
+            Return My.Computer.FileSystem.SpecialDirectories.MyDocuments
+        End If
+        Return dldos
     End Function
 
     Public Sub commandeftp(chemin As String, commande As String)

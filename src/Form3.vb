@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Net
-
 Public Class Form3
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -15,22 +12,7 @@ Public Class Form3
 
     Public Sub vérifico()
         Try
-            Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
-            readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
-            readRequest2.Method = WebRequestMethods.Ftp.ListDirectory
-            Dim reader2 As StreamReader
-            reader2 = New StreamReader(readRequest2.GetResponse.GetResponseStream)
-            Dim existe As Boolean = False
-            Dim fileName2 As String = reader2.ReadLine
-            Do While Not fileName2 Is Nothing
-                If fileName2 = TextBox1.Text Then
-                    existe = True
-                End If
-                fileName2 = reader2.ReadLine
-            Loop
-            reader2.Close()
-
-            If existe = True Then
+            If Form2.listeftp(ipserver & "utilisateur/").Contains(TextBox1.Text) Then
                 vérifico2()
             Else
                 MsgBox("Le pseudo: " & TextBox1.Text & " exsite pas", MsgBoxStyle.Critical)
@@ -57,7 +39,23 @@ Public Class Form3
         Dim strings As String() = System.IO.File.ReadAllLines(dostemps & "pass.txt")
         System.IO.File.Delete(dostemps & "pass.txt")
 
-        Dim BC() As Byte = System.Convert.FromBase64String(strings(0))
+        If décrypter(strings(0)) = TextBox2.Text Then
+            connexion(TextBox1.Text)
+        Else
+            MsgBox("le mots de passe est incorrect", MsgBoxStyle.Critical)
+        End If
+    End Sub
+
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        Timer2.Stop()
+        vérifico2()
+    End Sub
+
+    ''' <summary>
+    ''' A password or recovery code as the server keeps it (DES, base 64), in clear (Form18 too).
+    ''' </summary>
+    Public Function décrypter(texte As String) As String
+        Dim BC() As Byte = System.Convert.FromBase64String(texte)
         Dim CL() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
 
         Dim DEC As System.Security.Cryptography.DESCryptoServiceProvider =
@@ -69,19 +67,8 @@ Public Class Form3
         Dim decrypteur As System.Security.Cryptography.ICryptoTransform = DEC.CreateDecryptor()
 
         Dim BD() As Byte = decrypteur.TransformFinalBlock(BC, 0, BC.Length)
-        Dim passdecrypt As String = System.Text.Encoding.UTF8.GetString(BD)
-
-        If passdecrypt = TextBox2.Text Then
-            connexion(TextBox1.Text)
-        Else
-            MsgBox("le mots de passe est incorrect", MsgBoxStyle.Critical)
-        End If
-    End Sub
-
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
-        Timer2.Stop()
-        vérifico2()
-    End Sub
+        Return System.Text.Encoding.UTF8.GetString(BD)
+    End Function
 
     ''' <summary>
     ''' Connecte le compte sur cet ordinateur (Form18 l'utilise aussi avec un code de récupération).
@@ -102,10 +89,7 @@ Public Class Form3
 
     Public Sub photoco()
         Try
-            If Form1.PictureBox11.Image IsNot Nothing Then
-                Form1.PictureBox11.Image.Dispose()
-                Form1.PictureBox11.Image = Nothing
-            End If
+            Form1.enleverphoto()
             My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & nomutilisateur & "/photo.png", doscompte & "photo.png", "", "", False, 100000, True)
             Form1.PictureBox11.Image = Image.FromFile(doscompte & "photo.png")
         Catch ex As Exception

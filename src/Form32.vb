@@ -38,16 +38,9 @@ Public Class Form32
         télécharger()
     End Sub
 
-    ''' <summary>
-    ''' Into the download folder of the settings, My Documents when none is chosen.
-    ''' </summary>
     Sub télécharger()
-        Dim dossier As String = dldos
-        If dossier = "" Then
-            dossier = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-        End If
         Try
-            My.Computer.Network.DownloadFile(urldl & "/" & Text, dossier & "\" & Text, "", "", False, 100000, True)
+            My.Computer.Network.DownloadFile(urldl & "/" & Text, Form2.dossiertéléchargement() & "\" & Text, "", "", False, 100000, True)
             MsgBox("le fichier: " & Text & " a bien êtê télécharger", MsgBoxStyle.Information)
         Catch ex As Exception
             Timer1.Start()
