@@ -159,11 +159,7 @@ Public Class AccountTests
         Using b As New Drawing.Bitmap(20, 10)
             b.Save(nouvelle, Drawing.Imaging.ImageFormat.Png)
         End Using
-        ' Mono's file dialog: the file name box, then Open.
-        Ui.OnDialog = Sub(d)
-                          Tous(d).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = nouvelle
-                          DirectCast(Tous(d).First(Function(c) TypeOf c Is Button AndAlso c.Text = "Open"), Button).PerformClick()
-                      End Sub
+        Ui.OnDialog = Sub(d) Ui.Choose(d, nouvelle)
         Clic(f.PictureBox10)
         Assert.That(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains("photo de profil"))), String.Join(" ", Ui.Messages))
         Using b As New Drawing.Bitmap(New MemoryStream(File.ReadAllBytes(Path.Combine(Ui.MemberDir(Membre), "photo.png"))))
@@ -203,18 +199,4 @@ Public Class AccountTests
         f.ChromeTabcontrol1.SelectedTab = f.TabPage6
         Return f
     End Function
-
-    Private Shared Function Tous(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Tous(x)))
-    End Function
-
-    ''' <summary>Raises Click (or LinkClicked) as a user's click does.</summary>
-    Private Shared Sub Clic(c As Control)
-        If TypeOf c Is LinkLabel Then
-            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                Invoke(c, {New LinkLabelLinkClickedEventArgs(DirectCast(c, LinkLabel).Links(0))})
-        Else
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        End If
-    End Sub
 End Class

@@ -201,7 +201,6 @@ Public Class Form1Tests
 
     ' A click on Form38's day n.
     Private Sub Clic(f38 As Form38, n As Integer)
-        Dim jour = f38.Controls.Find("PictureBox" & n, True)(0)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(jour, {EventArgs.Empty})
+        Ui.Clic(f38.Controls.Find("PictureBox" & n, True)(0))
     End Sub
 End Class

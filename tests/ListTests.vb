@@ -71,19 +71,9 @@ Public Class ListTests
         Return p
     End Function
 
-    Private Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Runs a step on a modal form from its own message loop, so the message boxes it opens get answered.</summary>
     Private Shared Sub Later(d As Form, work As Action)
         d.BeginInvoke(New MethodInvoker(Sub() work()))
-    End Sub
-
-    ''' <summary>Answers Mono's file dialog with a path, as typed into "File name" then Open.</summary>
-    Private Shared Sub Choose(d As Form, fichier As String)
-        d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fichier
-        d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
     End Sub
 
     <Test>
@@ -108,7 +98,7 @@ Public Class ListTests
         For Each nom In {"h3a.png", "h3b.png", "h3c.png"}
             Dim p = Png(nom)
             Ui.Reset()
-            Ui.OnDialog = Sub(d) Choose(d, p)
+            Ui.OnDialog = Sub(d) Ui.Choose(d, p)
             f7.Button1.PerformClick()
         Next
         Assert.AreEqual(3, f7.ListBox1.Items.Count)
@@ -117,9 +107,9 @@ Public Class ListTests
         Ui.Reset(DialogResult.Yes)
         Ui.OnDialog = Sub(d) Later(d, Sub()
                                           Dim f9 = TryCast(d, Form9)
-                                          Click(f9.PictureBox2)
+                                          Ui.Clic(f9.PictureBox2)
                                           titre = f9.Text
-                                          Click(f9.PictureBox3)
+                                          Ui.Clic(f9.PictureBox3)
                                       End Sub)
         f7.Button2.PerformClick()
         Assert.AreEqual("image 2/3", titre)
@@ -138,10 +128,10 @@ Public Class ListTests
         File.Copy(Png("h3y.png"), dostemps & "\imges\h3y.png")
         Dim doc = Path.Combine(work, "h3doc.txt")
         File.WriteAllText(doc, "mon fichier")
-        Ui.OnDialog = Sub(d) Choose(d, doc)
-        Click(f2.TextBox15)
+        Ui.OnDialog = Sub(d) Ui.Choose(d, doc)
+        Ui.Clic(f2.TextBox15)
         Assert.AreEqual(doc, f2.TextBox15.Text)
-        Click(f2.PictureBox9)
+        Ui.Clic(f2.PictureBox9)
         Assert.That(Ui.WaitFor(Function() f2.ListBox1.Items.Contains("h3doc.txt")), String.Join(" ", Ui.Messages))
         Dim enligne = Path.Combine(Ui.MemberDir(Pseudo), "liste", "h3publie", "h3doc.txt")
         Assert.AreEqual("mon fichier", File.ReadAllText(Path.Combine(enligne, "h3doc.txt")))

@@ -43,6 +43,22 @@ Public Module Ui
         Return True
     End Function
 
+    ''' <summary>Raises Click (or LinkClicked) as a user's click does.</summary>
+    Public Sub Clic(c As Control)
+        If TypeOf c Is LinkLabel Then
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(c, {New LinkLabelLinkClickedEventArgs(DirectCast(c, LinkLabel).Links(0))})
+        Else
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        End If
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog with a path, as typed into "File name" then Open.</summary>
+    Public Sub Choose(d As Form, fichier As String)
+        d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fichier
+        d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+    End Sub
+
     ''' <summary>The program's own form instances (My.Forms of Sysaria).</summary>
     Friend ReadOnly Property Forms As Global.Sysaria.My.MyProject.MyForms
         Get
