@@ -32,14 +32,16 @@ fi
 cp /tmp/sysaria-updater/Updater.exe "$site/Lormerix downloaders update.exe"
 cp /tmp/sysaria-updater/Updater.exe "$site/Lormerix downloaders.exe"
 
-# certificate of the SMTP host, trusted by OpenSSL and Mono
-if [ ! -f /usr/local/share/ca-certificates/sysaria-smtp.crt ]; then
-  openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=mail51.lwspanel.com" \
-    -addext "subjectAltName=DNS:mail51.lwspanel.com" \
-    -keyout /usr/local/share/ca-certificates/sysaria-smtp.key \
-    -out /usr/local/share/ca-certificates/sysaria-smtp.crt 2>/dev/null
+# certificates of the SMTP host and the update server, trusted by OpenSSL and Mono
+ca=/usr/local/share/ca-certificates
+certificat() {
+  [ -f "$ca/sysaria-$1.crt" ] && return
+  openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=$2" -addext "subjectAltName=DNS:$2" \
+    -keyout "$ca/sysaria-$1.key" -out "$ca/sysaria-$1.crt" 2>/dev/null
   update-ca-certificates >/dev/null 2>&1
-fi
+}
+certificat smtp mail51.lwspanel.com
+certificat updates updates.example
 : > "$root/mailbox.txt"
 
 
@@ -49,9 +51,9 @@ start() { "$@" >> "$root/stubs.log" 2>&1 & echo $! >> "$root/pids"; }
 start "$py" -m http.server --bind 127.0.0.1 --directory "$www" 80
 start "$py" -m http.server --bind 127.0.0.1 --directory "$www" 81
 start "$py" "$here/ftp_server.py" "$site" "$pass" 21
-start "$py" "$here/smtp_server.py" /usr/local/share/ca-certificates/sysaria-smtp.crt \
-  /usr/local/share/ca-certificates/sysaria-smtp.key "$root/mailbox.txt" 587
-for port in 80 81 21 587; do
+start "$py" "$here/https_server.py" "$ca/sysaria-updates.crt" "$ca/sysaria-updates.key" "$www" 443
+start "$py" "$here/smtp_server.py" "$ca/sysaria-smtp.crt" "$ca/sysaria-smtp.key" "$root/mailbox.txt" 587
+for port in 80 81 443 21 587; do
   for _ in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
 done
 echo "stand-ins up: web root $www, mailbox $root/mailbox.txt"
