@@ -59,7 +59,7 @@ Public Class Form41
         NetworkCred = New System.Net.NetworkCredential
         MyUsername = "noreply@mailer.example"
         NetworkCred.UserName = MyUsername
-        NetworkCred.Password = "SMTP_PASSWORD_PLACEHOLDER"
+        NetworkCred.Password = System.Configuration.ConfigurationManager.AppSettings("passmail")
         MySmtpClient.Credentials = NetworkCred
 
 
