@@ -115,6 +115,8 @@ Public Class Form33
     ''' 4/4 shows 1/4.
     ''' </summary>
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
+        ' Load downloaded nothing for a count outside 1 to 10, so there is no picture to go to.
+        If nimage < 1 Or nimage > 10 Then Exit Sub
         If intex = nimage Then
             intex = 1
             ' Disposing releases the file handle of the picture being replaced, so only the one
@@ -136,6 +138,7 @@ Public Class Form33
     ''' at 1/4 shows 4/4.
     ''' </summary>
     Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
+        If nimage < 1 Or nimage > 10 Then Exit Sub
         If intex = 1 Then
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(dostemps & "image" & nimage & ".png")

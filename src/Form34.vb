@@ -38,7 +38,8 @@ Public Class Form34
     Private Sub Form34_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         ' Image.FromFile keeps photo.png locked until the image is disposed, so deleting before
         ' Dispose would fail.
-        PictureBox1.Image.Dispose()
+        ' The image is Nothing when the photo's download failed during Load.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         File.Delete(dostemps + "photo.png")
 
 

@@ -74,7 +74,7 @@ Public Class Form1Tests
         Dim dossier = Path.Combine(Path.GetTempPath(), "h1-dl-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dossier)
         Prépare("0,0,0,0", dossier)
-        SeedFile("h1auteur", "h1liste", "h1fichier.txt")
+        Dim d = SeedFile("h1auteur", "h1liste", "h1fichier.txt")
         Ui.Reset()
         Ouvre("h1fichier.txt")
         Dim f32 = Ui.Forms.Form32
@@ -88,6 +88,16 @@ Public Class Form1Tests
         Ui.Forms.Form33.Close()
         f32.Button3.PerformClick()
         Assert.That(Ui.Forms.Form34.Text, [Is].EqualTo("A propos de h1auteur"))
+        Ui.Forms.Form34.Close()
+        ' A count the server gives with no pictures, and a member with no photo.
+        File.WriteAllText(Path.Combine(d, "image.txt"), "0")
+        f32.Button2.PerformClick()
+        Ui.Clic(Ui.Forms.Form33.PictureBox2)
+        Ui.Clic(Ui.Forms.Form33.PictureBox3)
+        Assert.That(Ui.Forms.Form33.Text, [Is].EqualTo("image de h1fichier.txt 1/0"))
+        Ui.Forms.Form33.Close()
+        File.Delete(Path.Combine(Ui.MemberDir("h1auteur"), "photo.png"))
+        f32.Button3.PerformClick()
         Ui.Forms.Form34.Close()
         Directory.Delete(dossier, True)
     End Sub
