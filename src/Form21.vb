@@ -2,7 +2,11 @@ Imports System.Net
 Imports System.IO
 
 Public Class Form21
-
+    ''' <summary>
+    ''' Failed tries of Timer1 and Timer2 since the last click on Button1. At 10 the retries stop and
+    ''' the user is told.
+    ''' </summary>
+    Dim essais As Integer = 0
    
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
 
@@ -28,6 +32,7 @@ Public Class Form21
             System.IO.Directory.CreateDirectory(dostemps + TextBox1.Text)
             System.IO.Directory.Delete(dostemps + TextBox1.Text)
 
+            essais = 0
             vérifiliste()
 
         Catch ex As Exception
@@ -44,20 +49,21 @@ Public Class Form21
             Dim Request As FtpWebRequest = FtpWebRequest.Create(ipserver + "utilisateur/" + nomutilisateur + "/liste/")
             Request.Credentials = New NetworkCredential("ftpuser", passftp)
             Request.Method = WebRequestMethods.Ftp.ListDirectory
-            Dim Reader As StreamReader = New StreamReader(Request.GetResponse().GetResponseStream())
+            Using Reader As StreamReader = New StreamReader(Request.GetResponse().GetResponseStream())
 
 
-            ' Each remote list name becomes a local folder, so the existence test below uses the
-            ' local file system's name matching.
-            Dim currentLine As String = Reader.ReadLine()
-            While currentLine IsNot Nothing
-                If DansDossierTemp(currentLine) Then
-                    System.IO.Directory.CreateDirectory(dostemps + currentLine)
-                End If
-                currentLine = Reader.ReadLine()
-            End While
+                ' Each remote list name becomes a local folder, so the existence test below uses the
+                ' local file system's name matching.
+                Dim currentLine As String = Reader.ReadLine()
+                While currentLine IsNot Nothing
+                    If DansDossierTemp(currentLine) Then
+                        System.IO.Directory.CreateDirectory(dostemps + currentLine)
+                    End If
+                    currentLine = Reader.ReadLine()
+                End While
 
-            Reader.Close()
+                Reader.Close()
+            End Using
 
             If Directory.Exists(dostemps + TextBox1.Text) Then
                 Dim di As String()
@@ -87,7 +93,7 @@ Public Class Form21
             End If
 
         Catch ex As Exception
-            ' Any failure restarts Timer1, which repeats the whole check with no retry limit.
+            ' Any failure restarts Timer1, which repeats the whole check up to 10 times.
             Timer1.Start()
         End Try
 
@@ -102,18 +108,19 @@ Public Class Form21
             Dim Request As FtpWebRequest = FtpWebRequest.Create(ipserver + "utilisateur/" + nomutilisateur + "/liste/")
             Request.Credentials = New NetworkCredential("ftpuser", passftp)
             Request.Method = WebRequestMethods.Ftp.ListDirectory
-            Dim Reader As StreamReader = New StreamReader(Request.GetResponse().GetResponseStream())
+            Using Reader As StreamReader = New StreamReader(Request.GetResponse().GetResponseStream())
 
 
-            Dim currentLine As String = Reader.ReadLine()
-            While currentLine IsNot Nothing
-                If DansDossierTemp(currentLine) Then
-                    System.IO.Directory.CreateDirectory(dostemps + currentLine)
-                End If
-                currentLine = Reader.ReadLine()
-            End While
+                Dim currentLine As String = Reader.ReadLine()
+                While currentLine IsNot Nothing
+                    If DansDossierTemp(currentLine) Then
+                        System.IO.Directory.CreateDirectory(dostemps + currentLine)
+                    End If
+                    currentLine = Reader.ReadLine()
+                End While
 
-            Reader.Close()
+                Reader.Close()
+            End Using
 
             If Directory.Exists(dostemps + TextBox1.Text) Then
                 Dim di As String()
@@ -141,7 +148,8 @@ Public Class Form21
             End If
 
         Catch ex As Exception
-            Timer1.Start()
+            essais += 1
+            If essais < 10 Then Timer1.Start() Else MsgBox("la liste: " + TextBox1.Text + " n'a pas pu êtê créer", vbCritical)
         End Try
     End Sub
     Sub creerliste()
@@ -159,7 +167,7 @@ Public Class Form21
             response.Close()
             fini()
         Catch ex As Exception
-            ' Any MakeDirectory failure retries through Timer2 until it succeeds.
+            ' Any MakeDirectory failure retries through Timer2, up to 10 times.
             Timer2.Start()
         End Try
 
@@ -183,7 +191,8 @@ Public Class Form21
             response.Close()
             fini()
         Catch ex As Exception
-            Timer2.Start()
+            essais += 1
+            If essais < 10 Then Timer2.Start() Else MsgBox("la liste: " + TextBox1.Text + " n'a pas pu êtê créer", vbCritical)
         End Try
     End Sub
     Private Function DansDossierTemp(nom As String) As Boolean
@@ -203,7 +212,7 @@ Public Class Form21
         End Try
     End Function
     ''' <summary>
-    ''' Closing the dialog here is the only path that ends the retries.
+    ''' Closing the dialog here ends the retries, as the tenth failure does.
     ''' </summary>
     Sub fini()
         Form2.Button22.Show()

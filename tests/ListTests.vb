@@ -79,6 +79,19 @@ Public Class ListTests
     <Test>
     Public Sub ANewListAppearsInTheComboBoxAndOnTheServer()
         Dim f2 = Account()
+        ' An image waiting in temps\imges keeps that folder from being deleted: the user is told.
+        File.Copy(Png("h3w.png"), dostemps & "\imges\h3w.png")
+        Ui.OnDialog = Sub(d) Later(d, Sub()
+                                          Dim f21 = TryCast(d, Form21)
+                                          f21.TextBox1.Text = "h3nouvelle"
+                                          f21.Button1.PerformClick()
+                                          Ui.WaitFor(Function() Ui.Messages.Count > 0, 10)
+                                          f21.Close()
+                                      End Sub)
+        f2.Button20.PerformClick()
+        StringAssert.Contains("la liste: h3nouvelle n'a pas pu êtê créer", String.Join(" ", Ui.Messages))
+        File.Delete(dostemps & "\imges\h3w.png")
+        Ui.Reset()
         Ui.OnDialog = Sub(d) Later(d, Sub()
                                           Dim f21 = TryCast(d, Form21)
                                           f21.TextBox1.Text = "h3nouvelle"
