@@ -13,6 +13,8 @@ Public Class Form8
             Else
                 MsgBox("vous êtes pas connecter a internet", MsgBoxStyle.Critical)
             End If
+        Catch ex As SmtpException
+            MsgBox("le message n'a pas pu être envoyé: " & ex.Message, MsgBoxStyle.Critical)
         Catch ex As Exception
             MsgBox("vous êtes pas connecter a internet", MsgBoxStyle.Critical)
         End Try
@@ -46,8 +48,8 @@ Public Class Form8
         Smtp.Port = "587"
         Smtp.Credentials = MesIds
         Smtp.EnableSsl = True
-        ' A failure here propagates to Button1_Click's Try, shows the not-connected message and
-        ' leaves the form open.
+        ' A failure here propagates to Button1_Click's Try, shows why the send failed and leaves
+        ' the form open.
         Smtp.Send(Courrier)
         MsgBox("Le message a été envoyé", MsgBoxStyle.Information)
         Close()
