@@ -7,7 +7,7 @@ Public Class Form14
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe")
+            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
             file123()
         Catch ex As Exception
             Timer1.Start()
@@ -23,7 +23,7 @@ Public Class Form14
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Timer1.Stop()
         Try
-            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe")
+            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
             file123()
         Catch ex As Exception
             Timer1.Start()
@@ -31,7 +31,7 @@ Public Class Form14
     End Sub
     Sub dlupdate()
         Try
-            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe")
+            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
             mister()
         Catch ex As Exception
             Timer2.Start()
@@ -52,7 +52,7 @@ Public Class Form14
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Timer2.Stop()
         Try
-            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe")
+            My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
             mister()
         Catch ex As Exception
             Timer2.Start()

@@ -53,6 +53,9 @@ Public Class Form1Tests
         Ui.Forms.Form1.Close()
         Assert.That(Ui.WaitFor(Function() File.Exists(dosmisajour & "update.log")))
         StringAssert.Contains("would install", File.ReadAllText(dosmisajour & "update.log"))
+        ' The next start fetches the update again over the files the last one left.
+        Ui.Forms.Form1.Show()
+        Assert.That(Ui.WaitFor(Function() Ui.Forms.Form1.misdlfini = 1), "fetched again")
     End Sub
 
     <Test>
