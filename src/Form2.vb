@@ -23,6 +23,11 @@ Partial Public Class Form2
 
     Public vérification As Integer = 0
     Private set2 As Integer = 0
+    ''' <summary>
+    ''' Failed tries of Timer2, Timer22 and Timer23 since their check began. At 10 the retries stop
+    ''' and the user is told.
+    ''' </summary>
+    Private essais As Integer = 0
 
     Public Sub New()
         InitializeComponent()
@@ -336,7 +341,7 @@ Partial Public Class Form2
     End Sub
 
     Public Sub vérificompte2()
-
+        essais = 0
         Try
 
 
@@ -465,7 +470,8 @@ Partial Public Class Form2
 
             End If
         Catch ex As Exception
-            Timer2.Start()
+            essais += 1
+            If essais < 10 Then Timer2.Start() Else MsgBox("le compte: " & TextBox10.Text & " n'a pas pu êtê créer", MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -1313,6 +1319,7 @@ Partial Public Class Form2
     End Sub
 
     Public Sub vifificomptemail()
+        essais = 0
         Try
             Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
             readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
@@ -1381,7 +1388,8 @@ Partial Public Class Form2
                 MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
             End If
         Catch ex As Exception
-            Timer22.Start()
+            essais += 1
+            If essais < 10 Then Timer22.Start() Else MsgBox("le mots de passe n'a pas pu êtê envoyer", MsgBoxStyle.Critical)
             Exit Sub
         End Try
 
@@ -1391,6 +1399,7 @@ Partial Public Class Form2
         If TextBox8.Text = "" Then
             MsgBox("merci d'entrer un pseudo", MsgBoxStyle.Critical)
         Else
+            essais = 0
             Try
                 Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
                 readRequest2.Credentials = New NetworkCredential("utilisateur_ftp", passftp)
@@ -1451,7 +1460,8 @@ Partial Public Class Form2
                 MsgBox("Le pseudo: " & TextBox8.Text & " exsite pas", MsgBoxStyle.Critical)
             End If
         Catch ex As Exception
-            Timer23.Start()
+            essais += 1
+            If essais < 10 Then Timer23.Start() Else MsgBox("le pseudo: " & TextBox8.Text & " n'a pas pu êtê vérifier", MsgBoxStyle.Critical)
             Exit Sub
         End Try
 

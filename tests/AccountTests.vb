@@ -67,6 +67,25 @@ Public Class AccountTests
     End Sub
 
     <Test>
+    Public Sub AnImageWaitingInImgesStopsTheChecksWithAMessage()
+        ' The checks delete every folder of temps, and cannot delete imges while it holds a file.
+        File.WriteAllText(dostemps & "imges\h2attente.png", "")
+        Try
+            Dim f = Form2Compte()
+            f.TextBox10.Text = "h2nouveau"
+            f.TextBox11.Text = "secret2"
+            f.TextBox13.Text = "h2nouveau"
+            f.Button15.PerformClick()
+            Assert.That(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains("le compte: h2nouveau n'a pas pu êtê créer")), 10))
+            f.TextBox8.Text = Membre
+            Clic(f.LinkLabel3)
+            Assert.That(Ui.WaitFor(Function() Ui.Messages.Any(Function(m) m.Contains("le mots de passe n'a pas pu êtê envoyer")), 10))
+        Finally
+            File.Delete(dostemps & "imges\h2attente.png")
+        End Try
+    End Sub
+
+    <Test>
     Public Sub LogsInWithTheRightPassword()
         Ui.Reset()
         Dim f = Ui.Forms.Form3
