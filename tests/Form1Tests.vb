@@ -100,8 +100,14 @@ Public Class Form1Tests
         Assert.That(Ui.Forms.Form33.Text, [Is].EqualTo("image de h1fichier.txt 1/0"))
         Ui.Forms.Form33.Close()
         File.Delete(Path.Combine(Ui.MemberDir("h1auteur"), "photo.png"))
+        ' The user goes on past the failed download, as the error dialog offers, then closes.
+        Dim erreurs As New List(Of String)
+        Dim continuer As Threading.ThreadExceptionEventHandler = Sub(s, e) erreurs.Add(e.Exception.GetType().Name)
+        AddHandler Application.ThreadException, continuer
         f32.Button3.PerformClick()
         Ui.Forms.Form34.Close()
+        RemoveHandler Application.ThreadException, continuer
+        Assert.That(erreurs, [Is].EqualTo({"WebException"}))
         Directory.Delete(dossier, True)
     End Sub
 
