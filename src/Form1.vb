@@ -25,6 +25,8 @@ Public Class Form1
 
         ipserver = ConfigurationManager.AppSettings("ipserver")
         passftp = ConfigurationManager.AppSettings("passftp")
+        passmail = ConfigurationManager.AppSettings("passmail")
+        passmail2 = ConfigurationManager.AppSettings("passmail2")
 
         If File.ReadAllLines(connecter)(0) = 1 Then
             nomutilisateur = File.ReadAllLines(compte)(0)

@@ -1053,7 +1053,7 @@ Partial Public Class Form2
             MonEmail.Subject = "compte Lormerix downloaders"
             MonEmail.Body = body
             MonServeurSmtp.Port = "587"
-            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", System.Configuration.ConfigurationManager.AppSettings("passmail2"))
+            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", passmail2)
             MonServeurSmtp.EnableSsl = True
             Dim MaPieceJointe As New System.Net.Mail.Attachment(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
             Dim MaPieceJointe2 As New System.Net.Mail.Attachment(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
@@ -1087,7 +1087,7 @@ Partial Public Class Form2
             MonEmail.Subject = "compte Lormerix downloaders"
             MonEmail.Body = body
             MonServeurSmtp.Port = "587"
-            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", System.Configuration.ConfigurationManager.AppSettings("passmail2"))
+            MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", passmail2)
             MonServeurSmtp.EnableSsl = True
             Dim MaPieceJointe As New System.Net.Mail.Attachment(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
             Dim MaPieceJointe2 As New System.Net.Mail.Attachment(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
@@ -1306,7 +1306,7 @@ Partial Public Class Form2
         MonEmail.Subject = "mots de passe oublier"
         MonEmail.Body = body
         MonServeurSmtp.Port = "587"
-        MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", System.Configuration.ConfigurationManager.AppSettings("passmail2"))
+        MonServeurSmtp.Credentials = New Net.NetworkCredential("noreply@produit.example", passmail2)
         MonServeurSmtp.EnableSsl = True
         MonServeurSmtp.Send(MonEmail)
 

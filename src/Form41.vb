@@ -59,7 +59,7 @@ Public Class Form41
         NetworkCred = New System.Net.NetworkCredential
         MyUsername = "noreply@mailer.example"
         NetworkCred.UserName = MyUsername
-        NetworkCred.Password = System.Configuration.ConfigurationManager.AppSettings("passmail")
+        NetworkCred.Password = passmail
         MySmtpClient.Credentials = NetworkCred
 
 

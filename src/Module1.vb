@@ -14,6 +14,8 @@ Module Module1
     Public ipsite As String = "http://logiciels.app.example:81/"
     Public ipserver As String = ""
     Public passftp As String = ""
+    Public passmail As String = ""
+    Public passmail2 As String = ""
     ''' <summary>
     ''' Form9 reads and deletes images in the imges subfolder of this path.
     ''' </summary>

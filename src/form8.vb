@@ -38,7 +38,7 @@ Public Class Form8
         Dim objet As String = message
         Dim Courrier As New System.Net.Mail.MailMessage
         Dim Smtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
-        Dim MesIds As New System.Net.NetworkCredential("noreply@mailer.example", System.Configuration.ConfigurationManager.AppSettings("passmail"))
+        Dim MesIds As New System.Net.NetworkCredential("noreply@mailer.example", passmail)
         Courrier.From = New MailAddress("noreply@mailer.example")
         Courrier.To.Add("contact@mailer.example")
         Courrier.To.Add("dev1@mailer.example")
