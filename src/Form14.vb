@@ -8,12 +8,12 @@ Public Class Form14
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
-            file123()
+            écrireappli()
         Catch ex As Exception
             Timer1.Start()
         End Try
     End Sub
-    Sub file123()
+    Sub écrireappli()
         Dim sw As New StreamWriter(dosmisajour + "appli.txt")
         sw.WriteLine(Application.StartupPath)
         sw.Close()
@@ -24,7 +24,7 @@ Public Class Form14
         Timer1.Stop()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
-            file123()
+            écrireappli()
         Catch ex As Exception
             Timer1.Start()
         End Try
@@ -32,13 +32,13 @@ Public Class Form14
     Sub dlupdate()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
-            mister()
+            dlfini()
         Catch ex As Exception
             Timer2.Start()
         End Try
 
     End Sub
-    Sub mister()
+    Sub dlfini()
         Try
             Process.Start(dosmisajour + "\Lormerix downloaders update.exe")
             End
@@ -53,7 +53,7 @@ Public Class Form14
         Timer2.Stop()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
-            mister()
+            dlfini()
         Catch ex As Exception
             Timer2.Start()
 

@@ -5,13 +5,13 @@ Public Class Form15
         Me.Visible = False
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
-            file123()
+            écrireappli()
         Catch ex As Exception
             Timer1.Start()
         End Try
 
     End Sub
-    Sub file123()
+    Sub écrireappli()
         Dim sw As New StreamWriter(dosmisajour + "appli.txt")
         sw.WriteLine(Application.StartupPath)
         sw.Close()
@@ -20,7 +20,7 @@ Public Class Form15
     Sub dlupdate()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
-            mister()
+            dlfini()
         Catch ex As Exception
             Timer2.Start()
         End Try
@@ -30,7 +30,7 @@ Public Class Form15
         Timer1.Stop()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders.exe", dosmisajour + "\Lormerix downloaders.exe", "", "", False, 100000, True)
-            file123()
+            écrireappli()
         Catch ex As Exception
             Timer1.Start()
         End Try
@@ -41,13 +41,13 @@ Public Class Form15
         Timer2.Stop()
         Try
             My.Computer.Network.DownloadFile("https://updates.example/lormerix downloaders/Lormerix downloaders update.exe", dosmisajour + "\Lormerix downloaders update.exe", "", "", False, 100000, True)
-            mister()
+            dlfini()
         Catch ex As Exception
             Timer2.Start()
         End Try
 
     End Sub
-    Sub mister()
+    Sub dlfini()
         Form1.NotifyIcon1.BalloonTipTitle = "mis a jour"
         Form1.NotifyIcon1.BalloonTipText = "téléchargement de la mis a jour est terminer" + vbNewLine + "la mis a jour vas s'intaller après la fermature de Lormerix downloaders"
         Form1.NotifyIcon1.ShowBalloonTip(1)

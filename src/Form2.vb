@@ -178,11 +178,11 @@ Partial Public Class Form2
     End Sub
 
     Private Sub Form2_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
-        Dim répense As MsgBoxResult
+        Dim réponse As MsgBoxResult
 
-        répense = MsgBox("voulez vous enregister ?", MsgBoxStyle.YesNo)
+        réponse = MsgBox("voulez vous enregister ?", MsgBoxStyle.YesNo)
 
-        If répense = MsgBoxResult.Yes Then
+        If réponse = MsgBoxResult.Yes Then
             Dim cleUtilisateur As RegistryKey
             cleUtilisateur = Registry.CurrentUser
             Dim KeyValue As Integer = 0
@@ -601,7 +601,7 @@ Partial Public Class Form2
 
         PictureBox7.Image.Save(dostemps & "\photo.png")
 
-        intexup()
+        indexup()
 
     End Sub
 
@@ -622,7 +622,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Public Sub intexup()
+    Public Sub indexup()
         Try
             My.Computer.Network.UploadFile(dostemps & "index.php", ipserver & "utilisateur/" & TextBox10.Text & "/index.php")
             IO.File.Delete(dostemps & "index.php")
@@ -1179,7 +1179,7 @@ Partial Public Class Form2
                 Dim fic As New System.IO.FileInfo(_fichier)
                 My.Computer.Network.UploadFile(dostemps & fic.Name, ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération/" & fic.Name)
             Next
-            créercomtpefini2()
+            créercomptefini2()
         Catch ex As Exception
             Timer19.Start()
             Exit Sub
@@ -1193,7 +1193,7 @@ Partial Public Class Form2
                 Dim fic As New System.IO.FileInfo(_fichier)
                 My.Computer.Network.UploadFile(dostemps & fic.Name, ipserver & "utilisateur/" & TextBox10.Text & "/code de récupération/" & fic.Name)
             Next
-            créercomtpefini2()
+            créercomptefini2()
         Catch ex As Exception
             Timer19.Start()
             Exit Sub
@@ -1201,7 +1201,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Public Sub créercomtpefini2()
+    Public Sub créercomptefini2()
 
         For Each _fichier As String In IO.Directory.GetFiles(dostemps)
             Dim fic As New System.IO.FileInfo(_fichier)
@@ -1218,7 +1218,7 @@ Partial Public Class Form2
             MsgBox("merci d'entrer un pseudo", MsgBoxStyle.Critical)
             Exit Sub
         Else
-            vifificomptemail()
+            vérificomptemail()
         End If
     End Sub
 
@@ -1318,7 +1318,7 @@ Partial Public Class Form2
         MsgBox("le mots de passe vous a êtê envoyer par mail", MsgBoxStyle.Information)
     End Sub
 
-    Public Sub vifificomptemail()
+    Public Sub vérificomptemail()
         essais = 0
         Try
             Dim readRequest2 As FtpWebRequest = FtpWebRequest.Create(ipserver & "utilisateur/")
@@ -1333,7 +1333,7 @@ Partial Public Class Form2
             Loop
             reader2.Close()
             If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
-                vifificomptemail2()
+                vérificomptemail2()
                 For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
                     Dim fic As New System.IO.FileInfo(_fichier)
                     System.IO.Directory.Delete(dostemps & fic.Name)
@@ -1350,7 +1350,7 @@ Partial Public Class Form2
             Exit Sub
         End Try
     End Sub
-    Public Sub vifificomptemail2()
+    Public Sub vérificomptemail2()
         Try
             My.Computer.Network.DownloadFile(ipsite & "lormerix downloaders/utilisateur/" & TextBox8.Text & "/pass.txt", dostemps & "pass.txt")
             mailpassoubli()
@@ -1375,7 +1375,7 @@ Partial Public Class Form2
             Loop
             reader2.Close()
             If System.IO.Directory.Exists(dostemps & TextBox8.Text) Then
-                vifificomptemail2()
+                vérificomptemail2()
                 For Each _fichier As String In IO.Directory.GetDirectories(dostemps)
                     Dim fic As New System.IO.FileInfo(_fichier)
                     System.IO.Directory.Delete(dostemps & fic.Name)
@@ -1559,9 +1559,9 @@ Partial Public Class Form2
     End Sub
 
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
-        Dim répense As MsgBoxResult
-        répense = MsgBox("voulez vous vraiment supprimer la liste: " & ComboBox4.SelectedItem & " et ses fichiers ?", MsgBoxStyle.YesNo)
-        If répense = MsgBoxResult.Yes Then
+        Dim réponse As MsgBoxResult
+        réponse = MsgBox("voulez vous vraiment supprimer la liste: " & ComboBox4.SelectedItem & " et ses fichiers ?", MsgBoxStyle.YesNo)
+        If réponse = MsgBoxResult.Yes Then
             supprimerliste()
         End If
     End Sub
@@ -1718,9 +1718,9 @@ Partial Public Class Form2
             MsgBox("merci de selectionner un fichier", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Dim répense As MsgBoxResult
-        répense = MsgBox("voulez vous vraiment supprimer le fichier: " & ListBox1.SelectedItem & " ?", MsgBoxStyle.YesNo)
-        If répense = MsgBoxResult.Yes Then
+        Dim réponse As MsgBoxResult
+        réponse = MsgBox("voulez vous vraiment supprimer le fichier: " & ListBox1.SelectedItem & " ?", MsgBoxStyle.YesNo)
+        If réponse = MsgBoxResult.Yes Then
             fichierenligne = ListBox1.SelectedItem
             supprimerfichier()
         End If

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Preview of the pictures for the item chosen in Form32. intex is the 1-based position of the
+''' Preview of the pictures for the item chosen in Form32. index is the 1-based position of the
 ''' picture shown and nimage is how many were downloaded; the files are kept under dostemps as
 ''' image1.png to imageN.png.
 ''' </summary>
@@ -10,7 +10,7 @@ Public Class Form33
     ''' Starts at 1 and is set back to 1 on closing, so the window always opens on the first
     ''' picture.
     ''' </summary>
-    Dim intex As Integer = 1
+    Dim index As Integer = 1
     ''' <summary>
     ''' Stays 0 until Load reads the count, and is set back to 0 on closing.
     ''' </summary>
@@ -107,7 +107,7 @@ Public Class Form33
             PictureBox1.Image = Image.FromFile(dostemps & "image1.png")
         End If
         ' For the item "X" with 4 pictures this gives "image de X 1/4".
-        Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+        Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
     End Sub
 
     ''' <summary>
@@ -117,19 +117,19 @@ Public Class Form33
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
         ' Load downloaded nothing for a count outside 1 to 10, so there is no picture to go to.
         If nimage < 1 Or nimage > 10 Then Exit Sub
-        If intex = nimage Then
-            intex = 1
+        If index = nimage Then
+            index = 1
             ' Disposing releases the file handle of the picture being replaced, so only the one
             ' shown is held open.
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(dostemps & "image1.png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         Else
-            intex += 1
+            index += 1
             PictureBox1.Image.Dispose()
-            ' The file name follows from intex. For example, intex = 3 loads image3.png.
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & intex & ".png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            ' The file name follows from index. For example, index = 3 loads image3.png.
+            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         End If
     End Sub
 
@@ -139,16 +139,16 @@ Public Class Form33
     ''' </summary>
     Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
         If nimage < 1 Or nimage > 10 Then Exit Sub
-        If intex = 1 Then
+        If index = 1 Then
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(dostemps & "image" & nimage & ".png")
-            intex = nimage
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            index = nimage
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         Else
-            intex -= 1
+            index -= 1
             PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & intex & ".png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         End If
     End Sub
 
@@ -228,7 +228,7 @@ Public Class Form33
         ' Resets the state so that a reused instance starts again at the first picture with no
         ' count.
         nimage = 0
-        intex = 1
+        index = 1
     End Sub
 
     Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel1.Paint
@@ -240,16 +240,16 @@ Public Class Form33
     ''' only the arrow image.
     ''' </summary>
     Private Sub Panel1_Click(sender As Object, e As EventArgs) Handles Panel1.Click
-        If intex = nimage Then
-            intex = 1
+        If index = nimage Then
+            index = 1
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(dostemps & "image1.png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         Else
-            intex += 1
+            index += 1
             PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & intex & ".png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         End If
     End Sub
 
@@ -261,16 +261,16 @@ Public Class Form33
     ''' Same as clicking PictureBox3, so the whole left strip moves to the previous picture.
     ''' </summary>
     Private Sub Panel2_Click(sender As Object, e As EventArgs) Handles Panel2.Click
-        If intex = 1 Then
+        If index = 1 Then
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(dostemps & "image" & nimage & ".png")
-            intex = nimage
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            index = nimage
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         Else
-            intex -= 1
+            index -= 1
             PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & intex & ".png")
-            Me.Text = "image de " & Form32.Text & " " & intex & "/" & nimage
+            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
+            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
         End If
     End Sub
 
