@@ -185,7 +185,6 @@ Partial Public Class Form2
         If réponse = MsgBoxResult.Yes Then
             Dim cleUtilisateur As RegistryKey
             cleUtilisateur = Registry.CurrentUser
-            Dim KeyValue As Integer = 0
 
             Dim regkey As Microsoft.Win32.RegistryKey
             regkey = cleUtilisateur.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
@@ -555,11 +554,8 @@ Partial Public Class Form2
 
         If TextBox14.Visible = True Then
 
-            Dim Clef2 As String = "CHANGEME"
             Dim res2 As String
             Dim sourceBytes2() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox13.Text & TextBox14.Text)
-            Dim codageBytesCle2() As Byte = System.Text.Encoding.UTF8.GetBytes(Clef2)
-            Dim DES2 As New DESCryptoServiceProvider
             DES.Key = codageBytesCle
             DES.IV = codageBytesCle
             Dim encrypteur2 As ICryptoTransform
@@ -574,11 +570,8 @@ Partial Public Class Form2
         Else
 
 
-            Dim Clef2 As String = "CHANGEME"
             Dim res2 As String
             Dim sourceBytes2() As Byte = System.Text.Encoding.UTF8.GetBytes(TextBox13.Text & ComboBox2.Text)
-            Dim codageBytesCle2() As Byte = System.Text.Encoding.UTF8.GetBytes(Clef2)
-            Dim DES2 As New DESCryptoServiceProvider
             DES.Key = codageBytesCle
             DES.IV = codageBytesCle
             Dim encrypteur2 As ICryptoTransform
@@ -1116,7 +1109,7 @@ Partial Public Class Form2
             System.IO.File.Delete(dostemps & fic.Name)
         Next
 
-        Dim c1BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr.ToString())
+        Dim c1BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr)
         Dim c1BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
 
         Dim c1 As System.Security.Cryptography.DESCryptoServiceProvider =
@@ -1128,13 +1121,12 @@ Partial Public Class Form2
         Dim encrypteur1 As System.Security.Cryptography.ICryptoTransform = c1.CreateEncryptor()
         Dim c1BytesCrypted() As Byte = encrypteur1.TransformFinalBlock(c1BytesPass, 0, c1BytesPass.Length)
         Dim c1Crypter As String = Convert.ToBase64String(c1BytesCrypted)
-        Dim file1 As String = dostemps & "code 1 de récupération " & TextBox10.Text & ".txt"
 
         Dim sw1 As New StreamWriter(dostemps & "code 1 de récupération " & TextBox10.Text & ".txt")
         sw1.WriteLine(c1Crypter)
         sw1.Close()
 
-        Dim c2BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr2.ToString())
+        Dim c2BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr2)
         Dim c2BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
 
         Dim c2 As System.Security.Cryptography.DESCryptoServiceProvider =
@@ -1146,13 +1138,12 @@ Partial Public Class Form2
         Dim encrypteur2 As System.Security.Cryptography.ICryptoTransform = c2.CreateEncryptor()
         Dim c2BytesCrypted() As Byte = encrypteur2.TransformFinalBlock(c2BytesPass, 0, c2BytesPass.Length)
         Dim c2Crypter As String = Convert.ToBase64String(c2BytesCrypted)
-        Dim file2 As String = dostemps & "code 2 de récupération " & TextBox10.Text & ".txt"
 
         Dim sw2 As New StreamWriter(dostemps & "code 2 de récupération " & TextBox10.Text & ".txt")
         sw2.WriteLine(c2Crypter)
         sw2.Close()
 
-        Dim c3BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr3.ToString())
+        Dim c3BytesPass() As Byte = System.Text.Encoding.UTF8.GetBytes(passstr3)
         Dim c3BytesCle() As Byte = System.Text.Encoding.UTF8.GetBytes("CHANGEME")
 
         Dim c3 As System.Security.Cryptography.DESCryptoServiceProvider =
@@ -1164,7 +1155,6 @@ Partial Public Class Form2
         Dim encrypteur3 As System.Security.Cryptography.ICryptoTransform = c3.CreateEncryptor()
         Dim c3BytesCrypted() As Byte = encrypteur3.TransformFinalBlock(c3BytesPass, 0, c3BytesPass.Length)
         Dim c3Crypter As String = Convert.ToBase64String(c3BytesCrypted)
-        Dim file3 As String = dostemps & "code 3 de récupération " & TextBox10.Text & ".txt"
 
         Dim sw3 As New StreamWriter(dostemps & "code 3 de récupération " & TextBox10.Text & ".txt")
         sw3.WriteLine(c3Crypter)

@@ -10,7 +10,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 10)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -49,7 +48,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 10)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -88,7 +86,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 10)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -127,7 +124,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 10)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -166,7 +162,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 10)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -205,7 +200,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -244,7 +238,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -283,7 +276,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -322,7 +314,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -361,7 +352,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -400,7 +390,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -439,7 +428,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -478,7 +466,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -517,7 +504,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -556,7 +542,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(1, 5)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -595,7 +580,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(30, 50)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -634,7 +618,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(30, 50)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -673,7 +656,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(30, 50)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
@@ -712,7 +694,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(5, 8)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -751,7 +732,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(5, 8)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -790,7 +770,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(5, 8)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -829,7 +808,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(5, 8)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
@@ -868,7 +846,6 @@ Public Class Form38
                 Dim nombre As Integer
                 Dim nombrealéatoire As New Random
                 nombre = nombrealéatoire.Next(50, 70)
-                Dim msgXP As String = Strings.Right(nombre.ToString, 6)
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")

@@ -35,7 +35,6 @@ Public Class Form8
         ' VERSION resolves to Module1.version, so a message "hi" produces "hi", a blank line,
         ' "version: 2.2", then the OS line.
         Dim message As String = TextBox1.Text & vbNewLine & vbNewLine & "version: " & VERSION & vbNewLine & "OS: " & My.Computer.Info.OSFullName
-        Dim objet As String = message
         Dim Courrier As New System.Net.Mail.MailMessage
         Dim Smtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
         Dim MesIds As New System.Net.NetworkCredential("noreply@mailer.example", passmail)
@@ -44,7 +43,7 @@ Public Class Form8
         Courrier.To.Add("dev1@mailer.example")
         Courrier.To.Add("dev2@mailer.example")
         Courrier.Subject = "message pour le dev"
-        Courrier.Body = objet
+        Courrier.Body = message
         Smtp.Port = "587"
         Smtp.Credentials = MesIds
         Smtp.EnableSsl = True
