@@ -13,8 +13,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -51,8 +51,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -89,8 +89,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -127,8 +127,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -165,8 +165,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -203,8 +203,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -241,8 +241,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -279,8 +279,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -317,8 +317,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -355,8 +355,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -393,8 +393,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -431,8 +431,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -469,8 +469,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -507,8 +507,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -545,8 +545,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -583,8 +583,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -621,8 +621,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -659,8 +659,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -697,8 +697,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -735,8 +735,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -773,8 +773,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -811,8 +811,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/money.txt", dostemps & "money.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "money.txt")
                 File.Delete(dostemps & "money.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "money.txt")
                 fichier2.WriteLine(calcul2)
@@ -849,8 +849,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/XP.txt", dostemps & "XP.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "XP.txt")
                 File.Delete(dostemps & "XP.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + nombre
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + nombre
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "XP.txt")
                 fichier2.WriteLine(calcul2)
@@ -884,8 +884,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/level.txt", dostemps & "level.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "level.txt")
                 File.Delete(dostemps & "level.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + 1
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + 1
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "level.txt")
                 fichier2.WriteLine(calcul2)
@@ -919,8 +919,8 @@ Public Class Form38
                 My.Computer.Network.DownloadFile(ipsite & "/lormerix downloaders/utilisateur/" & nomutilisateur & "/level.txt", dostemps & "level.txt")
                 Dim boite() As String = System.IO.File.ReadAllLines(dostemps & "level.txt")
                 File.Delete(dostemps & "level.txt")
-                Dim args2 = boite(0)
-                Dim calcul2 As Double = args2 + 2
+                Dim valeur = boite(0)
+                Dim calcul2 As Double = valeur + 2
                 Dim fichier2 As StreamWriter
                 fichier2 = New StreamWriter(dostemps & "level.txt")
                 fichier2.WriteLine(calcul2)
