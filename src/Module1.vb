@@ -1,6 +1,6 @@
 Module Module1
     ''' <summary>
-    ''' Read as VERSION by Form8, so the feedback mail reports this value.
+    ''' Form8's feedback mail reports this value.
     ''' </summary>
     Public version As String = "2.2"
     ''' <summary>

@@ -32,9 +32,9 @@ Public Class Form8
     End Sub
 
     Public Sub mail()
-        ' VERSION resolves to Module1.version, so a message "hi" produces "hi", a blank line,
+        ' With Module1.version 2.2, a message "hi" produces "hi", a blank line,
         ' "version: 2.2", then the OS line.
-        Dim message As String = TextBox1.Text & vbNewLine & vbNewLine & "version: " & VERSION & vbNewLine & "OS: " & My.Computer.Info.OSFullName
+        Dim message As String = TextBox1.Text & vbNewLine & vbNewLine & "version: " & version & vbNewLine & "OS: " & My.Computer.Info.OSFullName
         Dim Courrier As New System.Net.Mail.MailMessage
         Dim Smtp As New System.Net.Mail.SmtpClient("mail51.lwspanel.com")
         Dim MesIds As New System.Net.NetworkCredential("noreply@mailer.example", passmail)
