@@ -172,7 +172,7 @@ Public Class Form1Tests
         Assert.That(Ui.Forms.Form1.NotifyIcon1.BalloonTipTitle, [Is].EqualTo("serveur"))
     End Sub
 
-    ' The local files of DESIGN §3 as a test needs them before Form1 starts.
+    ' The local files of Module1's folders as a test needs them before Form1 starts.
     Private Sub Prépare(réglages As String, Optional dossier As String = "", Optional membre As String = "")
         Directory.CreateDirectory(dosparamètre)
         Directory.CreateDirectory(doscompte)
@@ -188,7 +188,7 @@ Public Class Form1Tests
         End If
     End Sub
 
-    ' An online file as DESIGN §3 lays it out, with three images, of a new member.
+    ' An online file as Form2 puts it online, with three images, of a new member.
     Private Function SeedFile(membre As String, liste As String, nom As String) As String
         Ui.SeedMember(membre, "pass", membre & "@h1.example")
         membres.Add(membre)

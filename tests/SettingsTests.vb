@@ -7,7 +7,7 @@ Public Class SettingsTests
 
     <SetUp>
     Public Sub PrepareFolders()
-        ' The local folders Form1 makes at start (DESIGN §3), nobody logged in, no settings yet.
+        ' The local folders Form1 makes at start, nobody logged in, no settings yet.
         Directory.CreateDirectory(Sysaria.Module1.dosparamètre)
         Directory.CreateDirectory(Sysaria.Module1.doscompte)
         Directory.CreateDirectory(Sysaria.Module1.dostemps)
