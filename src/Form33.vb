@@ -112,9 +112,9 @@ Public Class Form33
 
     ''' <summary>
     ''' Next picture, wrapping from the last to the first. For example, with nimage = 4 a click at
-    ''' 4/4 shows 1/4.
+    ''' 4/4 shows 1/4. Panel1 does the same, so the whole right strip moves and not only the arrow.
     ''' </summary>
-    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click, Panel1.Click
         ' Load downloaded nothing for a count outside 1 to 10, so there is no picture to go to.
         If nimage < 1 Or nimage > 10 Then Exit Sub
         If index = nimage Then
@@ -135,9 +135,9 @@ Public Class Form33
 
     ''' <summary>
     ''' Previous picture, wrapping from the first to the last. For example, with nimage = 4 a click
-    ''' at 1/4 shows 4/4.
+    ''' at 1/4 shows 4/4. Panel2 does the same for the whole left strip.
     ''' </summary>
-    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click, Panel2.Click
         If nimage < 1 Or nimage > 10 Then Exit Sub
         If index = 1 Then
             PictureBox1.Image.Dispose()
@@ -235,43 +235,8 @@ Public Class Form33
 
     End Sub
 
-    ''' <summary>
-    ''' Same as clicking PictureBox2, so the whole right strip moves to the next picture and not
-    ''' only the arrow image.
-    ''' </summary>
-    Private Sub Panel1_Click(sender As Object, e As EventArgs) Handles Panel1.Click
-        If index = nimage Then
-            index = 1
-            PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image1.png")
-            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
-        Else
-            index += 1
-            PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
-            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
-        End If
-    End Sub
-
     Private Sub Panel2_Paint(sender As Object, e As PaintEventArgs) Handles Panel2.Paint
 
-    End Sub
-
-    ''' <summary>
-    ''' Same as clicking PictureBox3, so the whole left strip moves to the previous picture.
-    ''' </summary>
-    Private Sub Panel2_Click(sender As Object, e As EventArgs) Handles Panel2.Click
-        If index = 1 Then
-            PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & nimage & ".png")
-            index = nimage
-            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
-        Else
-            index -= 1
-            PictureBox1.Image.Dispose()
-            PictureBox1.Image = Image.FromFile(dostemps & "image" & index & ".png")
-            Me.Text = "image de " & Form32.Text & " " & index & "/" & nimage
-        End If
     End Sub
 
     ''' <summary>

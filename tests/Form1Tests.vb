@@ -97,6 +97,8 @@ Public Class Form1Tests
         f32.Button2.PerformClick()
         Ui.Clic(Ui.Forms.Form33.PictureBox2)
         Ui.Clic(Ui.Forms.Form33.PictureBox3)
+        Ui.Clic(Ui.Forms.Form33.Panel1)
+        Ui.Clic(Ui.Forms.Form33.Panel2)
         Assert.That(Ui.Forms.Form33.Text, [Is].EqualTo("image de h1fichier.txt 1/0"))
         Ui.Forms.Form33.Close()
         File.Delete(Path.Combine(Ui.MemberDir("h1auteur"), "photo.png"))
