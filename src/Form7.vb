@@ -1,7 +1,7 @@
 Imports System.IO
 ''' <summary>
-''' The images that go with the next file put online: the files of dostemps\imges\, listed as
-''' Form9 refills them. Form2 uploads them as image1.png to imageN.png.
+''' The images that go with the next file put online: the files of dostemps\imges\ (Form9 lists
+''' them again after a delete). Form2 uploads them as image1.png to imageN.png.
 ''' </summary>
 Public Class Form7
     Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load

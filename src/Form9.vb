@@ -70,12 +70,7 @@ Public Class Form9
                 System.IO.File.Delete(dostemps & "\imges\" & Form7.ListBox1.SelectedItem)
                 ' The list is rebuilt from the folder, so it matches the files on disk, and Label8
                 ' receives the new count.
-                Form7.ListBox1.Items.Clear()
-                For Each fichier In Directory.GetFiles(dostemps & "\imges\")
-                    Dim info As New FileInfo(fichier)
-                    Form7.ListBox1.Items.Add(info.Name)
-                Next
-                Form7.Label8.Text = Form7.ListBox1.Items.Count
+                Form7.chargerimages()
                 MsgBox("L'image a bien êtê suppimer", MsgBoxStyle.Information)
                 Me.Close()
             Case Else
