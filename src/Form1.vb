@@ -51,9 +51,7 @@ Public Class Form1
     ''' </summary>
     Sub misajour()
         Try
-            Dim client As New WebClient
-            Dim nouvelle = client.DownloadString("http://updates.example/lormerix downloaders/version.txt")
-            If Val(nouvelle) > Val(version) Then
+            If nouvelleversion() Then
                 If File.ReadAllLines(setting)(2) = 1 Then
                     Form15.Show()
                 Else
@@ -64,6 +62,16 @@ Public Class Form1
             Timer2.Start()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' True when version.txt on the update server names a newer version than this one (Form2's
+    ''' "rechercher des mis a jours" asks it too).
+    ''' </summary>
+    Public Function nouvelleversion() As Boolean
+        Dim client As New WebClient
+        Dim nouvelle = client.DownloadString("http://updates.example/lormerix downloaders/version.txt").Trim()
+        Return New System.Version(nouvelle) > New System.Version(version)
+    End Function
 
     ''' <summary>
     ''' Releases the member's photo (doscompte\photo.png) before a login or after a log-out.

@@ -104,10 +104,7 @@ Partial Public Class Form2
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Try
-            Dim clien As New WebClient
-            Dim versionserveur = clien.DownloadString("http://updates.example/lormerix downloaders/version.txt").Trim()
-
-            If New System.Version(versionserveur) > New System.Version(version) Then
+            If Form1.nouvelleversion() Then
                 Form14.Show()
             Else
                 Button8.Text = "aucune mis a jour disponible"
