@@ -21,6 +21,12 @@ Public Class ChromeTabcontrol
         End If
     End Sub
 
+    ' Mono moves the focus here while it removes the page that held it (log-out from TabPage6),
+    ' before the selected index follows the removal: enter the selected page only when there is one.
+    Protected Overrides Sub OnEnter(e As EventArgs)
+        If SelectedIndex < TabCount Then MyBase.OnEnter(e)
+    End Sub
+
     Protected Overrides Sub OnMouseEnter(e As EventArgs)
         MyBase.OnMouseEnter(e)
         State = MouseState.Over : Invalidate()

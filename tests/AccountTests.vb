@@ -190,9 +190,12 @@ Public Class AccountTests
     Public Sub LogOutRemovesTheMemberTabAndPhoto()
         Dim f = Form2Membre()
         Ui.Forms.Form1.PictureBox11.Image = New Drawing.Bitmap(8, 8)
+        f.Button20.Focus()
         Clic(f.PictureBox11)
         Assert.That(File.ReadAllLines(connecter)(0), [Is].EqualTo("0"))
         Assert.That(f.ChromeTabcontrol1.TabPages.Contains(f.TabPage6), [Is].False)
+        Assert.That(f.ChromeTabcontrol1.SelectedTab, [Is].SameAs(f.TabPage2))
+        Assert.That(f.TabPage2.Visible, [Is].True)
         Assert.That(Ui.Forms.Form1.PictureBox11.Image, [Is].Null)
     End Sub
 
